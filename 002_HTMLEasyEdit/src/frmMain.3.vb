@@ -57,15 +57,14 @@ Partial Public Class frmMain
             ' passed in and is opened instead of the template.
             Dim FirstOpen As String = Command()
             If FirstOpen <> "" Then
+                ' Quotes are stripped before the path is used, because a path containing spaces
+                ' arrives wrapped in quotes.
+                FirstOpen = Replace(FirstOpen, """", "")
                 Dim LCDIR As String = System.IO.Path.GetDirectoryName(FirstOpen) & "\"
                 Dim filename As String = IO.Path.GetFileName(FirstOpen)
                 ' BaseSTG is a <base href> tag naming the folder of the current file, and it is
                 ' rebuilt whenever that path changes.
                 BaseSTG = "<base href=""" & LCDIR & """ />" & vbNewLine
-
-                ' Quotes are stripped before opening because a path containing spaces arrives
-                ' wrapped in quotes.
-                FirstOpen = Replace(FirstOpen, """", "")
 
                 Dim file As New IO.StreamReader(FirstOpen)
                 txtEdit.Text = file.ReadToEnd()

@@ -367,7 +367,7 @@ Partial Public Class frmMain
             Dim selstart As Integer = txtEdit.SelectionStart.ToString
             Dim selend As Integer = txtEdit.SelectedText.Length
             txtEdit.SelectedText = tagtext
-            txtEdit.SelectionStart = tagstartindex + 7 + tagselectionlength + 1
+            txtEdit.SelectionStart = tagstartindex + 6 + tagselectionlength + 1
         Catch ex As Exception
             MsgBox(ex.Message, MsgBoxStyle.Critical)
         End Try
