@@ -2,7 +2,7 @@
 # ./run.sh test     builds both programs, the kernel32 stand-in, the stub update server and the tests
 #                   into bin/, sets up the PDF printer, and runs the tests under Xvfb.
 # ./run.sh editor   starts the editor; ./run.sh updater starts the updater alone. Both run from bin/
-#                   (built by "test") on $DISPLAY, or under Xvfb when it is unset, with MONO_IOMAP=all,
+#                   (built by "test") on $DISPLAY, or under Xvfb when it is unset, with MONO_IOMAP=all, LD_LIBRARY_PATH,
 #                   the PDF printer, and http_proxy pointing at the stub update server on port 8080,
 #                   which serves stubs/update-server/site (started here when it is not running).
 set -e
@@ -14,7 +14,9 @@ printer() {
     lpstat -p PDF >/dev/null 2>&1 || lpadmin -p PDF -v cups-pdf:/ -E -m lsb/usr/cups-pdf/CUPS-PDF_opt.ppd
     lpadmin -d PDF
 }
-export MONO_IOMAP=all
+# The programs start each other by paths with a backslash, from which Mono cannot tell their folder
+# when it looks for libkernel32.so; LD_LIBRARY_PATH names that folder.
+export MONO_IOMAP=all LD_LIBRARY_PATH="$PWD/bin"
 case "$1" in
 test)
     dotnet build tests/Tests.vbproj -nologo -v q

@@ -54,8 +54,10 @@ Public Class Form1
                         Dim filename As String = ""
                         Dim selfname As String = "HTML Easy Edit.exe"
                         Dim selffullpath As String = (apppath + ("\" + selfname))
-                        Dim appname As String = System.Windows.Forms.Application.ExecutablePath.Remove(0, ((System.Windows.Forms.Application.ExecutablePath.LastIndexOf("\") + 1)))
+                        Dim appname As String = IO.Path.GetFileName(System.Windows.Forms.Application.ExecutablePath)
                         Dim appfullpath As String = (apppath + ("\" + appname))
+                        ' The swap and the restart wait until every listed file is down.
+                        Dim restart As Boolean = False
 
                         For Each filename In downloadedfiles.Lines
                             If filename = "html-setup.exe" Then
@@ -77,22 +79,24 @@ Public Class Form1
                                         My.Computer.Network.DownloadFile((downloadurl + filename), (apppath + ("\" + filename)))
                                     End If
                                 End If
-                                MsgBox("Download successful! Application is now restarting.", MsgBoxStyle.Information, "HTML Easy Edit")
-
-
-                                If My.Computer.FileSystem.FileExists((selffullpath + ".old")) = True Then
-                                    My.Computer.FileSystem.DeleteFile((selffullpath + ".old"))
-                                End If
-                                If My.Computer.FileSystem.FileExists((appfullpath + ".old")) = True Then
-                                    My.Computer.FileSystem.DeleteFile((appfullpath + ".old"))
-                                End If
-                                My.Computer.FileSystem.RenameFile(selffullpath, selfname + ".old")
-                                My.Computer.FileSystem.RenameFile((apppath + ("\" + (selfname + ".new"))), selfname)
-                                My.Computer.FileSystem.RenameFile(appfullpath, (appname + ".old"))
-                                My.Computer.FileSystem.RenameFile((apppath + ("\" + (appname + ".new"))), appname)
-                                System.Diagnostics.Process.Start((apppath + "\HTML Easy Edit.exe"))
+                                restart = True
                             End If
                         Next
+                        If restart = True Then
+                            MsgBox("Download successful! Application is now restarting.", MsgBoxStyle.Information, "HTML Easy Edit")
+
+                            If My.Computer.FileSystem.FileExists((selffullpath + ".old")) = True Then
+                                My.Computer.FileSystem.DeleteFile((selffullpath + ".old"))
+                            End If
+                            If My.Computer.FileSystem.FileExists((appfullpath + ".old")) = True Then
+                                My.Computer.FileSystem.DeleteFile((appfullpath + ".old"))
+                            End If
+                            My.Computer.FileSystem.RenameFile(selffullpath, selfname + ".old")
+                            My.Computer.FileSystem.RenameFile((apppath + ("\" + (selfname + ".new"))), selfname)
+                            My.Computer.FileSystem.RenameFile(appfullpath, (appname + ".old"))
+                            My.Computer.FileSystem.RenameFile((apppath + ("\" + (appname + ".new"))), appname)
+                            System.Diagnostics.Process.Start((apppath + "\HTML Easy Edit.exe"))
+                        End If
                     End If
                 Else
 
