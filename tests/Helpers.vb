@@ -24,17 +24,24 @@ Module Helpers
     End Function
 
     ''' <summary>
-    ''' Runs action and, in each modal window that it opens in turn, clicks the button named next;
+    ''' Runs action and, in each modal window that it opens in turn, clicks the button, check box or
+    ''' option named next;
     ''' a step "=text" types text into that window's first text box instead.
     ''' </summary>
     Public Sub Answer(ByVal action As Action, ByVal ParamArray steps() As String)
         Dim i As Integer = 0
+        Dim ticks As Integer = 0
         Dim t As New Timer With {.Interval = 200}
         AddHandler t.Tick, Sub()
                                Dim top As Form = Application.OpenForms(Application.OpenForms.Count - 1)
+                               ticks += 1
+                               ' A window that the steps do not fit is closed after 10 seconds, so the test fails instead of hanging.
+                               If ticks > 50 AndAlso top.Modal Then top.Close()
                                If i < steps.Length AndAlso Not TypeOf top Is frmMain Then
                                    Dim c As Control = Find(top, steps(i))
                                    If TypeOf c Is IButtonControl Then DirectCast(c, IButtonControl).PerformClick()
+                                   If TypeOf c Is CheckBox Then DirectCast(c, CheckBox).Checked = Not DirectCast(c, CheckBox).Checked
+                                   If TypeOf c Is RadioButton Then DirectCast(c, RadioButton).Checked = True
                                    If c IsNot Nothing Then
                                        If steps(i).StartsWith("=") Then c.Text = steps(i).Substring(1)
                                        i += 1

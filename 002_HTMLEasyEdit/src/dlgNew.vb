@@ -1,5 +1,10 @@
 Public Class dlgNew
 
+    Private Sub dlgNew_VisibleChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MyBase.VisibleChanged
+        'Each time the dialog opens, the choice is remembered only when asked for
+        chkRemember.Checked = False
+    End Sub
+
     Private Sub OK_Button_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles OK_Button.Click
         'Puts the chosen page into the editor, and remembers the choice for File > New
         If rbBlank.Checked = True Then

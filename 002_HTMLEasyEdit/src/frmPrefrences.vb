@@ -1,7 +1,7 @@
 Public Class frmPrefrences
 
-    Private Sub frmPrefrences_Load(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MyBase.Load
-        'Shows the saved preferences
+    Private Sub frmPrefrences_VisibleChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MyBase.VisibleChanged
+        'Shows the saved preferences each time the dialog opens
         chkBlankDoc.Checked = My.Settings.BlankDoc
         chkCheckAuto.Checked = My.Settings.CheckAuto
         rbNewBlank.Checked = My.Settings.BlankMem
