@@ -39,7 +39,7 @@ Module Helpers
                                If ticks > 50 AndAlso top.Modal Then top.Close()
                                If i < steps.Length AndAlso Not TypeOf top Is frmMain Then
                                    Dim c As Control = Find(top, steps(i))
-                                   If TypeOf c Is IButtonControl Then DirectCast(c, IButtonControl).PerformClick()
+                                   If TypeOf c Is IButtonControl Then top.BeginInvoke(New Action(AddressOf DirectCast(c, IButtonControl).PerformClick))
                                    If TypeOf c Is CheckBox Then DirectCast(c, CheckBox).Checked = Not DirectCast(c, CheckBox).Checked
                                    If TypeOf c Is RadioButton Then DirectCast(c, RadioButton).Checked = True
                                    If c IsNot Nothing Then
