@@ -10,7 +10,7 @@ cd "$(dirname "$0")"
 printer() {
     [ -x /usr/sbin/cupsd ] && [ -e /usr/lib/cups/backend/cups-pdf ] ||
         { apt-get update -qq && DEBIAN_FRONTEND=noninteractive apt-get install -y -qq cups printer-driver-cups-pdf; }
-    pgrep -x cupsd >/dev/null || /usr/sbin/cupsd
+    pgrep -x cupsd >/dev/null || { /usr/sbin/cupsd; sleep 2; }
     lpstat -p PDF >/dev/null 2>&1 || lpadmin -p PDF -v cups-pdf:/ -E -m lsb/usr/cups-pdf/CUPS-PDF_opt.ppd
     lpadmin -d PDF
 }
