@@ -2,8 +2,6 @@ Imports HTML_Easy_Edit
 Imports Xunit
 
 Public Class FormsTests
-    Private Const Template As String = "<html>" & vbNewLine & vbNewLine & "<head>" & vbNewLine & vbNewLine & "<title>Page Title</title>" & vbNewLine & "</head>" & vbNewLine & vbNewLine & "<body>" & vbNewLine & vbNewLine & "</body>" & vbNewLine & vbNewLine & "</html>"
-
     <Fact>
     Public Sub NewFollowsTheRememberedChoiceOrAsksWithDlgNew()
         Dim f = Editor(Sub() Settings.BlankMem = True)

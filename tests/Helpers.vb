@@ -6,6 +6,8 @@ Imports Xunit
 ''' </summary>
 Module Helpers
     Public ReadOnly Settings As HTML_Easy_Edit.My.MySettings = HTML_Easy_Edit.My.MySettings.Default
+    ''' <summary>The page that the editor starts with and that File > New makes.</summary>
+    Public Const Template As String = "<html>" & vbNewLine & vbNewLine & "<head>" & vbNewLine & vbNewLine & "<title>Page Title</title>" & vbNewLine & "</head>" & vbNewLine & vbNewLine & "<body>" & vbNewLine & vbNewLine & "</body>" & vbNewLine & vbNewLine & "</html>"
 
     ''' <summary>
     ''' Shows a fresh default frmMain with the default settings, changed by arrange, after a first
@@ -63,12 +65,16 @@ Module Helpers
         Return Nothing
     End Function
 
+    ''' <summary>The ids of the windows on the display whose title matches the pattern.</summary>
+    Public Function Windows(ByVal title As String) As String()
+        Dim search As Process = Process.Start(New ProcessStartInfo("xdotool", "search --name """ & title & """") With {.UseShellExecute = False, .RedirectStandardOutput = True})
+        Return search.StandardOutput.ReadToEnd().Split({vbLf}, StringSplitOptions.RemoveEmptyEntries)
+    End Function
+
     ''' <summary>Waits up to 30 seconds for a window with this title on the display.</summary>
     Public Function WindowAppears(ByVal title As String) As Boolean
         For i As Integer = 1 To 60
-            Dim search As Process = Process.Start(New ProcessStartInfo("xdotool", "search --name """ & title & """") With {.UseShellExecute = False, .RedirectStandardOutput = True})
-            search.WaitForExit()
-            If search.ExitCode = 0 Then Return True
+            If Windows(title).Any() Then Return True
             Threading.Thread.Sleep(500)
         Next
         Return False

@@ -47,8 +47,7 @@ Public Class UpdateTests
     ''' <summary>Presses keys in the next message box that the programs show.</summary>
     Private Sub Press(ByVal keys As String)
         For i As Integer = 1 To 60
-            Dim search As Process = Process.Start(New ProcessStartInfo("xdotool", "search --name ""^HTML Easy Edit$""") With {.UseShellExecute = False, .RedirectStandardOutput = True})
-            For Each id In search.StandardOutput.ReadToEnd().Split({vbLf}, StringSplitOptions.RemoveEmptyEntries).Except(Pressed)
+            For Each id In Windows("^HTML Easy Edit$").Except(Pressed)
                 Threading.Thread.Sleep(500)
                 Process.Start("xdotool", "key --window " & id & " " & keys).WaitForExit()
                 Pressed.Add(id)
