@@ -1,10 +1,11 @@
 #!/usr/bin/env bash
 # ./run.sh test     builds both programs, the kernel32 stand-in, the stub update server and the tests
 #                   into bin/, sets up the PDF printer, and runs the tests under Xvfb.
-# ./run.sh editor   starts the editor; ./run.sh updater starts the updater alone. Both run from bin/
-#                   (built by "test") on $DISPLAY, or under Xvfb when it is unset, with MONO_IOMAP=all, LD_LIBRARY_PATH,
-#                   the PDF printer, and http_proxy pointing at the stub update server on port 8080,
-#                   which serves stubs/update-server/site (started here when it is not running).
+# ./run.sh editor [FILE]  starts the editor, opening FILE when given; ./run.sh updater starts the
+#                   updater alone. Both run from bin/ (built by "test") on $DISPLAY, or under Xvfb when
+#                   it is unset, with MONO_IOMAP=all, LD_LIBRARY_PATH, the PDF printer, and http_proxy
+#                   pointing at the stub update server on port 8080, which serves stubs/update-server/site
+#                   (started here when it is not running).
 set -e
 cd "$(dirname "$0")"
 printer() {
@@ -29,7 +30,9 @@ editor|updater)
         { mono bin/update-server.exe 8080 stubs/update-server/site & sleep 1; }
     export http_proxy=http://127.0.0.1:8080
     exe=bin/updater.exe; [ "$1" = editor ] && exe="bin/HTML Easy Edit.exe"
-    if [ -n "$DISPLAY" ]; then mono "$exe"; else xvfb-run -a -s "-screen 0 1280x1024x24" mono "$exe"; fi ;;
+    shift
+    [ $# -gt 0 ] && set -- "$(cd "$OLDPWD" && realpath -m -- "$1")"
+    if [ -n "$DISPLAY" ]; then mono "$exe" "$@"; else xvfb-run -a -s "-screen 0 1280x1024x24" mono "$exe" "$@"; fi ;;
 *)
-    sed -n '2,7p' "$0"; exit 2 ;;
+    sed -n '2,8p' "$0"; exit 2 ;;
 esac

@@ -22,7 +22,9 @@ Module UpdateServer
             Using client As TcpClient = listener.AcceptTcpClient()
                 Try
                     Serve(client.GetStream(), folder)
-                Catch ex As IOException
+                Catch ex As Exception
+                    ' A connection that closes before a whole request line (such as run.sh's check
+                    ' for a running server) is dropped, and the server goes on.
                 End Try
             End Using
         Loop
