@@ -23,7 +23,8 @@ test)
     dotnet build tests/Tests.vbproj -nologo -v q
     gcc -shared -fPIC -O2 -o bin/libkernel32.so stubs/kernel32/kernel32.c
     printer
-    HOME=$(mktemp -d) timeout 1800 xvfb-run -a -s "-screen 0 1280x1024x24" mono bin/Tests.exe ;;
+    # -noreset: a program that a test starts as another one ends must not meet the X server resetting.
+    HOME=$(mktemp -d) timeout 1800 xvfb-run -a -s "-noreset -screen 0 1280x1024x24" mono bin/Tests.exe ;;
 editor|updater)
     printer
     (echo > /dev/tcp/127.0.0.1/8080) 2>/dev/null ||
