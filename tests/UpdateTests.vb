@@ -78,9 +78,12 @@ Public Class UpdateTests
     Public Sub PatchReplacesEveryListedFileAndRestartsTheEditor()
         IO.File.WriteAllText(IO.Path.Combine(Temp, "old-version.txt"), "1.0.0.0")
         IO.File.WriteAllText(IO.Path.Combine(Site, "version.txt"), "1.0.0.1")
-        IO.File.WriteAllText(IO.Path.Combine(Site, "files.txt"), "HTML Easy Edit.exe" & vbCrLf & "updater.exe" & vbCrLf & "readme.txt")
+        Dim outside As String = IO.Path.GetFileName(TempFolder())
+        IO.File.WriteAllText(IO.Path.Combine(Site, "files.txt"), "readme.txt" & vbCrLf & "../" & outside & vbCrLf & "HTML Easy Edit.exe" & vbCrLf & "updater.exe" & vbCrLf)
         IO.File.WriteAllText(IO.Path.Combine(Install, "readme.txt"), "old")
+        IO.File.WriteAllText(IO.Path.Combine(Install, "updater.exe.new"), "left by an update that failed")
         IO.File.WriteAllText(IO.Path.Combine(Site, "readme.txt"), "new")
+        IO.File.WriteAllText(IO.Path.Combine(Site, outside), "outside")
         For Each exe In {"HTML Easy Edit.exe", "updater.exe"}
             IO.File.WriteAllBytes(IO.Path.Combine(Site, exe), IO.File.ReadAllBytes(IO.Path.Combine(Install, exe)).Concat({0, 1, 2}).ToArray())
         Next
@@ -93,6 +96,23 @@ Public Class UpdateTests
             Assert.Equal(New IO.FileInfo(IO.Path.Combine(Site, exe)).Length - 3, New IO.FileInfo(IO.Path.Combine(Install, exe & ".old")).Length)
         Next
         Assert.Equal("new", IO.File.ReadAllText(IO.Path.Combine(Install, "readme.txt")))
+        Assert.False(IO.File.Exists(IO.Path.Combine(Install, "..", outside)))
+        Assert.True(WindowAppears("Untitled - HTML Easy Edit v1.0"))
+        Process.Start("pkill", "-f """ & Install & """").WaitForExit()
+    End Sub
+
+    <Fact>
+    Public Sub PatchOfOtherFilesKeepsBothPrograms()
+        IO.File.WriteAllText(IO.Path.Combine(Temp, "old-version.txt"), "1.0.0.0")
+        IO.File.WriteAllText(IO.Path.Combine(Site, "version.txt"), "1.0.0.1")
+        IO.File.WriteAllText(IO.Path.Combine(Site, "files.txt"), "readme.txt")
+        IO.File.WriteAllText(IO.Path.Combine(Site, "readme.txt"), "new")
+        Dim updater As Process = Start("updater.exe")
+        Press("Return")
+        Press("Return")
+        Assert.True(updater.WaitForExit(30000))
+        Assert.Equal("new", IO.File.ReadAllText(IO.Path.Combine(Install, "readme.txt")))
+        Assert.Empty(IO.Directory.GetFiles(Install, "*.old"))
         Assert.True(WindowAppears("Untitled - HTML Easy Edit v1.0"))
         Process.Start("pkill", "-f """ & Install & """").WaitForExit()
     End Sub

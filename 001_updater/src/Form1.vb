@@ -60,6 +60,8 @@ Public Class Form1
                         Dim restart As Boolean = False
 
                         For Each filename In downloadedfiles.Lines
+                            ' An empty line, or an entry that would land outside the application folder, is skipped.
+                            If filename = "" OrElse Not IO.Path.GetFullPath((apppath + ("\" + filename)).Replace("\"c, IO.Path.DirectorySeparatorChar)).StartsWith(IO.Path.GetFullPath(apppath) + IO.Path.DirectorySeparatorChar) Then Continue For
                             If filename = "html-setup.exe" Then
                                 If My.Computer.FileSystem.FileExists((apppath + ("\" + filename))) = True Then
                                     My.Computer.FileSystem.DeleteFile((apppath + ("\" + filename)))
@@ -68,9 +70,15 @@ Public Class Form1
                                 System.Diagnostics.Process.Start((apppath + ("\" + filename)))
                             Else
                                 If filename = selfname Then
+                                    If My.Computer.FileSystem.FileExists((apppath + ("\" + (filename + ".new")))) = True Then
+                                        My.Computer.FileSystem.DeleteFile((apppath + ("\" + (filename + ".new"))))
+                                    End If
                                     My.Computer.Network.DownloadFile((downloadurl + filename), (apppath + ("\" + (filename + ".new"))))
                                 Else
                                     If filename = appname Then
+                                        If My.Computer.FileSystem.FileExists((apppath + ("\" + (filename + ".new")))) = True Then
+                                            My.Computer.FileSystem.DeleteFile((apppath + ("\" + (filename + ".new"))))
+                                        End If
                                         My.Computer.Network.DownloadFile((downloadurl + filename), (apppath + ("\" + (filename + ".new"))))
                                     Else
                                         If My.Computer.FileSystem.FileExists((apppath + ("\" + filename))) = True Then
@@ -91,10 +99,15 @@ Public Class Form1
                             If My.Computer.FileSystem.FileExists((appfullpath + ".old")) = True Then
                                 My.Computer.FileSystem.DeleteFile((appfullpath + ".old"))
                             End If
-                            My.Computer.FileSystem.RenameFile(selffullpath, selfname + ".old")
-                            My.Computer.FileSystem.RenameFile((apppath + ("\" + (selfname + ".new"))), selfname)
-                            My.Computer.FileSystem.RenameFile(appfullpath, (appname + ".old"))
-                            My.Computer.FileSystem.RenameFile((apppath + ("\" + (appname + ".new"))), appname)
+                            ' A program is swapped only when the list named it, so its .new file is down.
+                            If downloadedfiles.Lines.Contains(selfname) Then
+                                My.Computer.FileSystem.RenameFile(selffullpath, selfname + ".old")
+                                My.Computer.FileSystem.RenameFile((apppath + ("\" + (selfname + ".new"))), selfname)
+                            End If
+                            If downloadedfiles.Lines.Contains(appname) Then
+                                My.Computer.FileSystem.RenameFile(appfullpath, (appname + ".old"))
+                                My.Computer.FileSystem.RenameFile((apppath + ("\" + (appname + ".new"))), appname)
+                            End If
                             System.Diagnostics.Process.Start((apppath + "\HTML Easy Edit.exe"))
                         End If
                     End If
