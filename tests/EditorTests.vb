@@ -36,6 +36,9 @@ Public Class EditorTests
         Answer(AddressOf f.smiOpen.PerformClick, "Cancel")
         Assert.Equal("changed", f.txtEdit.Text)
         f.ofdHTML.FileName = page
+        ' Yes, then a cancelled save dialog, ends there: the open dialog's step is never reached.
+        Assert.Throws(Of Sdk.EqualException)(Sub() Answer(AddressOf f.smiOpen.PerformClick, "Yes", "Cancel", "Open"))
+        Assert.Equal("changed", f.txtEdit.Text)
         Answer(AddressOf f.OpenToolStripButton3.PerformClick, "No", "Open")
         Assert.Equal("<p>opened</p>", f.txtEdit.Text)
         Assert.Equal("open.html - HTML Easy Edit v1.0", f.Text)
@@ -67,6 +70,8 @@ Public Class EditorTests
         f.txtEdit.Text = "changed"
         Answer(AddressOf f.smiExit.PerformClick, "Cancel")
         Assert.False(f.IsDisposed)
+        Answer(AddressOf f.Close, "Yes", "Cancel")
+        Assert.False(f.IsDisposed)
         f.Size = New Size(600, 400)
         Dim page = TempFile("page.html")
         f.sfdHTML.FileName = page
@@ -75,6 +80,15 @@ Public Class EditorTests
         Assert.Equal("changed", IO.File.ReadAllText(page))
         Assert.Equal(600, Settings.Width)
         Assert.Equal(400, Settings.Height)
+        ' A save that fails keeps the window open.
+        f = Editor()
+        page = TempFile("page.html")
+        f.sfdHTML.FileName = page
+        Answer(AddressOf f.smiSaveAs.PerformClick, "Save")
+        IO.Directory.Delete(IO.Path.GetDirectoryName(page), True)
+        f.txtEdit.Text = "changed"
+        Answer(AddressOf f.Close, "Yes", "OK")
+        Assert.False(f.IsDisposed)
     End Sub
 
     <Fact>

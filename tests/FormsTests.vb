@@ -25,6 +25,14 @@ Public Class FormsTests
         Answer(AddressOf f.smiNew.PerformClick, "Basic HTML page", "OK")
         Assert.Equal(Template, f.txtEdit.Text)
         Assert.False(Settings.BlankMem Or Settings.unBlankMem)
+        ' After a saved file, the new page asks for a path of its own.
+        Dim page = TempFile("page.html")
+        f.sfdHTML.FileName = page
+        Answer(AddressOf f.smiSaveAs.PerformClick, "Save")
+        Settings.BlankMem = True
+        f.smiNew.PerformClick()
+        Answer(AddressOf f.smiSave.PerformClick, "Cancel")
+        Assert.Equal(Template, IO.File.ReadAllText(page))
     End Sub
 
     <Fact>
@@ -36,10 +44,12 @@ Public Class FormsTests
         Assert.True(Settings.BlankDoc And Settings.CheckAuto And Settings.unBlankMem)
         Assert.False(Settings.BlankMem)
         Settings.CheckAuto = False
+        Settings.OnceSaved = True
         f.Close()
         f = HTML_Easy_Edit.My.MyProject.Forms.frmMain
         f.Show()
         Assert.Equal("", f.txtEdit.Text)
+        Assert.False(Settings.OnceSaved)
     End Sub
 
     <Fact>
@@ -55,6 +65,11 @@ Public Class FormsTests
         find.txtReplace.Text = "dog"
         find.btnReplaceAll.PerformClick()
         Assert.Equal("a dog and a dog", f.txtEdit.Text)
+        ' Replace All ignores case, and ends when the replacement is the search text in another case.
+        f.txtEdit.Text = "a CAT"
+        find.btnReplaceAll.PerformClick()
+        Assert.Equal("a dog", f.txtEdit.Text)
+        Assert.True(Task.Run(Function() f.SearchAndReplace("</b></B>", "</B>", "</b>")).Wait(10000))
         find.txtFind.Text = "bird"
         Answer(AddressOf find.btnFind.PerformClick, "OK")
         find.Close()
@@ -68,6 +83,7 @@ Public Class FormsTests
         Answer(AddressOf f.smiConvert.PerformClick, "Open")
         Assert.Matches("<(b|strong)>strong words</(b|strong)>", f.txtEdit.Text)
         Assert.Equal("letter.rtf - HTML Easy Edit v1.0", f.Text)
+        Assert.False(Settings.OnceSaved Or Settings.SaveSTS)
     End Sub
 
     <Fact>

@@ -9,131 +9,135 @@ Partial Public Class frmMain
 
     Private Sub smiConvert_Click(sender As System.Object, e As System.EventArgs) Handles smiConvert.Click
         ''http://www.codeproject.com/Articles/131812/RTF-HTML-conversion-toolkit-for-NET-and-MONO
+        Try
 
-        If My.Settings.SaveSTS = True Then
+            If My.Settings.SaveSTS = True Then
 
-            'Get RTF file
-            If ofdRTF.ShowDialog() = Windows.Forms.DialogResult.OK Then
-                Dim converter2 As New RTFtoHTML() ' RTF parsing class
-                Dim c2html As New RichTextBox
+                'Get RTF file
+                If ofdRTF.ShowDialog() = Windows.Forms.DialogResult.OK Then
+                    Dim converter2 As New RTFtoHTML() ' RTF parsing class
+                    Dim c2html As New RichTextBox
 
-                'LoadFile work around, for variable filepath
-                c2html.LoadFile(ofdRTF.FileName)
+                    'LoadFile work around, for variable filepath
+                    c2html.LoadFile(ofdRTF.FileName)
 
-                ' The converter gets RTF markup, not a path, so the file goes through a
-                ' RichTextBox first. LoadFile(path) reads the file as RTF and throws if it is not
-                ' valid RTF, and nothing here catches that.
-                converter2.rtf = c2html.Rtf
+                    ' The converter gets RTF markup, not a path, so the file goes through a
+                    ' RichTextBox first. LoadFile(path) reads the file as RTF and throws if it is not
+                    ' valid RTF; the message box below shows that.
+                    converter2.rtf = c2html.Rtf
+                    c2html.Dispose()
 
-                'Convert rtf to html
-                txtEdit.Text = converter2.html
+                    'Convert rtf to html
+                    txtEdit.Text = converter2.html
 
-                'Show html file name in form title
-                Me.Text = (ofdRTF.SafeFileName & " - " & My.Application.Info.Title.ToString & " v" & My.Application.Info.Version.Major.ToString & "." & My.Application.Info.Version.Minor.ToString)
+                    'Show html file name in form title
+                    Me.Text = (ofdRTF.SafeFileName & " - " & My.Application.Info.Title.ToString & " v" & My.Application.Info.Version.Major.ToString & "." & My.Application.Info.Version.Minor.ToString)
 
-                'Shows html file path;name in status bar
-                lblFileName1.Text = ofdHTML.FileName
+                    'Shows rtf file path;name in status bar
+                    lblFileName1.Text = ofdRTF.FileName
 
-                ' Both flags end up True after a conversion, so the next conversion skips the save
-                ' prompt and a later "Yes" writes straight to SaveName.
-                My.Settings.OnceSaved = True
-                My.Settings.SaveSTS = True
-            End If
+                    ' The converted text is not on disk yet, so it counts as unsaved and has no path:
+                    ' closing asks first, and Save asks for a file name.
+                    My.Settings.OnceSaved = False
+                    My.Settings.SaveSTS = False
+                End If
 
-        Else
-            Dim result As MsgBoxResult
-            ' Yes saves and then converts, No converts without saving, and Cancel leaves the
-            ' editor unchanged.
-            result = MsgBox("Do you wish to save your changes?", MsgBoxStyle.YesNoCancel)
-            If result = vbYes Then
-                If My.Settings.OnceSaved = True Then
-                    ' StreamWriter(path) replaces any existing file at SaveName rather than
-                    ' appending.
-                    Dim sw1 As New StreamWriter(SaveName)
-                    sw1.Write(txtEdit.Text)
-                    sw1.Close()
-                Else
-                    ' Cancelling this dialog skips only the save; the RTF dialog below still
-                    ' opens.
-                    If sfdHTML.ShowDialog = DialogResult.OK Then
-                        'Set the SaveName var to whatever filepath the user chose in dialog box
-                        SaveName = sfdHTML.FileName
+            Else
+                Dim result As MsgBoxResult
+                ' Yes saves and then converts, No converts without saving, and Cancel leaves the
+                ' editor unchanged.
+                result = MsgBox("Do you wish to save your changes?", MsgBoxStyle.YesNoCancel)
+                If result = vbYes Then
+                    If My.Settings.OnceSaved = True Then
+                        ' StreamWriter(path) replaces any existing file at SaveName rather than
+                        ' appending.
                         Dim sw1 As New StreamWriter(SaveName)
                         sw1.Write(txtEdit.Text)
                         sw1.Close()
+                    Else
+                        ' Cancelling this dialog ends here, so the unsaved text is kept.
+                        If sfdHTML.ShowDialog = DialogResult.OK Then
+                            'Set the SaveName var to whatever filepath the user chose in dialog box
+                            SaveName = sfdHTML.FileName
+                            Dim sw1 As New StreamWriter(SaveName)
+                            sw1.Write(txtEdit.Text)
+                            sw1.Close()
+
+                            'Show html file name in form title
+                            Me.Text = (sfdHTML.FileName & " - " & My.Application.Info.Title.ToString & " v" & My.Application.Info.Version.Major.ToString & "." & My.Application.Info.Version.Minor.ToString)
+
+                            'Shows html file path;name in status bar
+                            lblFileName1.Text = sfdHTML.FileName
+                        Else
+                            Exit Sub
+                        End If
+                    End If
+
+
+                    'Get RTF file
+                    Dim converter As RTFtoHTML
+                    'create rtb outside of ofd loop
+                    Dim rtb As RichTextBox
+                    ' Cancelling here leaves the editor text, title and both flags unchanged.
+                    If ofdRTF.ShowDialog() = Windows.Forms.DialogResult.OK Then
+                        converter = New RTFtoHTML() ' RTF parsing class
+                        rtb = New RichTextBox
+
+                        'LoadFile work around, for variable filepath
+                        rtb.LoadFile(ofdRTF.FileName)
+
+                        converter.rtf = rtb.Rtf
+                        rtb.Dispose()
+
+                        'Convert rtf to html
+                        txtEdit.Text = converter.html
 
                         'Show html file name in form title
-                        Me.Text = (sfdHTML.FileName & " - " & My.Application.Info.Title.ToString & " v" & My.Application.Info.Version.Major.ToString & "." & My.Application.Info.Version.Minor.ToString)
+                        Me.Text = (ofdRTF.SafeFileName & " - " & My.Application.Info.Title.ToString & " v" & My.Application.Info.Version.Major.ToString & "." & My.Application.Info.Version.Minor.ToString)
 
-                        'Shows html file path;name in status bar
-                        lblFileName1.Text = sfdHTML.FileName
-                    Else
-                        'Do nothing
+                        'Shows rtf file path;name in status bar
+                        lblFileName1.Text = ofdRTF.FileName
+
+                        My.Settings.OnceSaved = False
+                        My.Settings.SaveSTS = False
                     End If
+
+
+                ElseIf result = vbNo Then
+                    'Get RTF file
+                    Dim converter As RTFtoHTML
+                    'create rtb outside of ofd loop
+                    Dim rtb As RichTextBox
+                    If ofdRTF.ShowDialog() = Windows.Forms.DialogResult.OK Then
+                        converter = New RTFtoHTML() ' RTF parsing class
+                        rtb = New RichTextBox
+
+                        'LoadFile work around, for variable filepath
+                        rtb.LoadFile(ofdRTF.FileName)
+
+                        converter.rtf = rtb.Rtf
+                        rtb.Dispose()
+
+                        'Convert rtf to html
+                        txtEdit.Text = converter.html
+
+                        'Show html file name in form title
+                        Me.Text = (ofdRTF.SafeFileName & " - " & My.Application.Info.Title.ToString & " v" & My.Application.Info.Version.Major.ToString & "." & My.Application.Info.Version.Minor.ToString)
+
+                        'Shows rtf file path;name in status bar
+                        lblFileName1.Text = ofdRTF.FileName
+
+                        My.Settings.OnceSaved = False
+                        My.Settings.SaveSTS = False
+                    End If
+                ElseIf result = vbCancel Then
+                    'Do nothing
                 End If
 
-
-                'Get RTF file
-                Dim converter As RTFtoHTML
-                'create rtb outside of ofd loop
-                Dim rtb As RichTextBox
-                ' Cancelling here leaves the editor text, title and both flags unchanged.
-                If ofdRTF.ShowDialog() = Windows.Forms.DialogResult.OK Then
-                    converter = New RTFtoHTML() ' RTF parsing class
-                    rtb = New RichTextBox
-
-                    'LoadFile work around, for variable filepath
-                    rtb.LoadFile(ofdRTF.FileName)
-
-                    converter.rtf = rtb.Rtf
-
-                    'Convert rtf to html
-                    txtEdit.Text = converter.html
-
-                    'Show html file name in form title
-                    Me.Text = (ofdRTF.SafeFileName & " - " & My.Application.Info.Title.ToString & " v" & My.Application.Info.Version.Major.ToString & "." & My.Application.Info.Version.Minor.ToString)
-
-                    'Shows html file path;name in status bar
-                    lblFileName1.Text = ofdHTML.FileName
-
-                    My.Settings.OnceSaved = True
-                    My.Settings.SaveSTS = True
-                End If
-
-
-            ElseIf result = vbNo Then
-                'Get RTF file
-                Dim converter As RTFtoHTML
-                'create rtb outside of ofd loop
-                Dim rtb As RichTextBox
-                If ofdRTF.ShowDialog() = Windows.Forms.DialogResult.OK Then
-                    converter = New RTFtoHTML() ' RTF parsing class
-                    rtb = New RichTextBox
-
-                    'LoadFile work around, for variable filepath
-                    rtb.LoadFile(ofdRTF.FileName)
-
-                    converter.rtf = rtb.Rtf
-
-                    'Convert rtf to html
-                    txtEdit.Text = converter.html
-
-                    'Show html file name in form title
-                    Me.Text = (ofdRTF.SafeFileName & " - " & My.Application.Info.Title.ToString & " v" & My.Application.Info.Version.Major.ToString & "." & My.Application.Info.Version.Minor.ToString)
-
-                    'Shows html file path;name in status bar
-                    lblFileName1.Text = ofdHTML.FileName
-
-                    My.Settings.OnceSaved = True
-                    My.Settings.SaveSTS = True
-                End If
-            ElseIf result = vbCancel Then
-                'Do nothing
             End If
-
-        End If
-
-
+        Catch ex As Exception
+            MsgBox(ex.Message, MsgBoxStyle.Critical)
+        End Try
     End Sub
 
     Private Sub ssmiTST_Click(sender As System.Object, e As System.EventArgs) Handles ssmiTST.Click

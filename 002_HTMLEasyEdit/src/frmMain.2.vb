@@ -25,11 +25,10 @@ Partial Public Class frmMain
                                      ByRef sRep As String) As String
 
         'Mod 20040121 added lower case to deal with upper case
-        Do Until InString(sMas, sDum) = 0 Or InString(sRep, sDum) > 0
+        Do Until InString(sMas.ToLower(), sDum.ToLower()) = 0 Or InString(sRep.ToLower(), sDum.ToLower()) > 0
             ' This loop stops at once, with nothing replaced, when sRep itself contains sDum,
-            ' because every pass would otherwise create a new match. Its test is exact-case while
-            ' the match below ignores case, so it runs only while an exact-case occurrence
-            ' remains.
+            ' because every pass would otherwise create a new match. Its test ignores case like
+            ' the match below, so it runs while any occurrence remains.
             For i As Integer = 1 To sMas.Length
                 ' Each pass replaces only the first match, found ignoring case, then scans again
                 ' from the start.
@@ -340,6 +339,9 @@ Partial Public Class frmMain
                         ' The template rule is the same in every branch. BlankMem gives an empty
                         ' page, otherwise unBlankMem gives the basic skeleton, otherwise dlgNew
                         ' asks.
+                        ' The new page has no path yet, so Save asks for one instead of writing over
+                        ' the last file.
+                        My.Settings.OnceSaved = False
                         If My.Settings.BlankMem = True Then
                             txtEdit.Text = ""
                         ElseIf My.Settings.unBlankMem = True Then
@@ -377,6 +379,7 @@ Partial Public Class frmMain
                             My.Application.Info.Version.Minor.ToString()
                             lblFileName1.Text = sfdHTML.FileName
 
+                            My.Settings.OnceSaved = False
                             If My.Settings.BlankMem = True Then
                                 txtEdit.Text = ""
                             ElseIf My.Settings.unBlankMem = True Then
@@ -393,6 +396,7 @@ Partial Public Class frmMain
                     End If
 
                 ElseIf msgVbx = MsgBoxResult.No Then
+                    My.Settings.OnceSaved = False
                     If My.Settings.BlankMem = True Then
                         txtEdit.Text = ""
                     ElseIf My.Settings.unBlankMem = True Then
@@ -408,6 +412,7 @@ Partial Public Class frmMain
                 Else
                 End If
             Else
+                My.Settings.OnceSaved = False
                 If My.Settings.BlankMem = True Then
                     txtEdit.Text = ""
                 ElseIf My.Settings.unBlankMem = True Then

@@ -8,18 +8,23 @@ Partial Public Class frmMain
             If My.Settings.SaveSTS <> True Then
                 Select Case MsgBox("Do you wish to save your changes?", vbYesNoCancel)
                     Case Is = vbYes
+                        ' The close stays cancelled until the text is written, so a cancelled
+                        ' save dialog or a failed write keeps the window and its text.
+                        e.Cancel = True
                         ' With OnceSaved True the text overwrites SaveName without showing a
                         ' dialog.
                         If My.Settings.OnceSaved = True Then
                             Dim file1 As New IO.StreamWriter(SaveName)
                             file1.Write(txtEdit.Text)
                             file1.Close()
+                            e.Cancel = False
                         Else
                             If sfdHTML.ShowDialog = DialogResult.OK Then
                                 SaveName = sfdHTML.FileName
                                 Dim file2 As New IO.StreamWriter(SaveName)
                                 file2.Write(txtEdit.Text)
                                 file2.Close()
+                                e.Cancel = False
                                 Me.Text = sfdHTML.FileName & " - " & My.Application.Info.Title.ToString() & " v" & My.Application.Info.Version.Major.ToString() & "." & My.Application.Info.Version.Minor.ToString()
                                 lblFileName1.Text = sfdHTML.FileName
                             End If
@@ -33,13 +38,13 @@ Partial Public Class frmMain
                 e.Cancel = False
             End If
 
-            ' Height and width are stored only for a normal window, so maximizing keeps the last
-            ' restored size for the next start.
+            ' Height and width are stored only for a normal window, so maximizing or minimizing
+            ' keeps the last restored size for the next start.
             If WindowState = FormWindowState.Maximized Then
                 My.Settings.Maximized = True
                 My.Settings.Save()
                 My.Settings.Reload()
-            Else
+            ElseIf WindowState = FormWindowState.Normal Then
                 My.Settings.Maximized = False
                 My.Settings.Height = Me.Height
                 My.Settings.Width = Me.Width
@@ -76,6 +81,7 @@ Partial Public Class frmMain
             Else
                 If My.Settings.BlankDoc = True Then
                     txtEdit.Text = ""
+                    My.Settings.OnceSaved = False
                 Else
                     txtEdit.Text = "<html>" & vbNewLine & vbNewLine & "<head>" & vbNewLine & vbNewLine & "<title>Page Title</title>" & vbNewLine & "</head>" & vbNewLine & vbNewLine & "<body>" & vbNewLine & vbNewLine & "</body>" & vbNewLine & vbNewLine & "</html>"
                     lblFileName1.Text = "Untitled"
@@ -172,10 +178,12 @@ Partial Public Class frmMain
                                 file2.Close()
                                 Me.Text = sfdHTML.FileName & " - " & My.Application.Info.Title.ToString() & " v" & My.Application.Info.Version.Major.ToString() & "." & My.Application.Info.Version.Minor.ToString()
                                 lblFileName1.Text = sfdHTML.FileName
+                            Else
+                                Exit Sub
                             End If
                         End If
-                        ' The open dialog follows the save step whether or not the save dialog was
-                        ' confirmed.
+                        ' The open dialog follows a finished save; a cancelled save dialog ends
+                        ' here and keeps the text.
                         If ofdHTML.ShowDialog = DialogResult.OK Then
                             Dim file As New IO.StreamReader(ofdHTML.FileName)
                             txtEdit.Text = file.ReadToEnd()
@@ -188,7 +196,7 @@ Partial Public Class frmMain
                             Dim LCDIR As String = System.IO.Path.GetDirectoryName(ofdHTML.FileName) & "\"
                             ' Reading the file sets OnceSaved and SaveSTS, so a later Save writes
                             ' back to this path without asking.
-                            BaseSTG = "<base href=""" & LCDIR & "\"" />" & vbNewLine
+                            BaseSTG = "<base href=""" & LCDIR & """ />" & vbNewLine
                         End If
                     Case Is = vbNo
                         If ofdHTML.ShowDialog = DialogResult.OK Then
@@ -216,7 +224,7 @@ Partial Public Class frmMain
                     My.Settings.OnceSaved = True
                     My.Settings.SaveSTS = True
                     Dim LCDIR As String = System.IO.Path.GetDirectoryName(ofdHTML.FileName) & "\"
-                    BaseSTG = "<base href=""" & LCDIR & "\"" />" & vbNewLine
+                    BaseSTG = "<base href=""" & LCDIR & """ />" & vbNewLine
                 End If
             End If
         Catch ex As Exception
@@ -269,7 +277,7 @@ Partial Public Class frmMain
             Else
                 If sfdHTML.ShowDialog = DialogResult.OK Then
                     SaveName = sfdHTML.FileName
-                    SavePath = sfdHTML.FileName.Trim(IO.Path.GetFileName(sfdHTML.FileName))
+                    SavePath = IO.Path.GetDirectoryName(sfdHTML.FileName) & "\"
                     Dim file2 As New IO.StreamWriter(SaveName)
                     file2.Write(txtEdit.Text)
                     file2.Close()
