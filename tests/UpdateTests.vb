@@ -62,6 +62,17 @@ Public Class UpdateTests
         Return String.Join(" ", IO.Directory.GetFiles(Install).Select(Function(f) IO.Path.GetFileName(f) & ":" & New IO.FileInfo(f).Length))
     End Function
 
+    ''' <summary>Runs a patch update from 1.0.0.0 to 1.0.0.1 with this file list, answering Yes and OK.</summary>
+    Private Sub Patch(ByVal files As String)
+        IO.File.WriteAllText(IO.Path.Combine(Temp, "old-version.txt"), "1.0.0.0")
+        IO.File.WriteAllText(IO.Path.Combine(Site, "version.txt"), "1.0.0.1")
+        IO.File.WriteAllText(IO.Path.Combine(Site, "files.txt"), files)
+        Dim updater As Process = Start("updater.exe")
+        Press("Return")
+        Press("Return")
+        Assert.True(updater.WaitForExit(30000))
+    End Sub
+
     <Fact>
     Public Sub FirstStartCheckForUpdateWritesTheVersionAndStartsTheUpdater()
         IO.File.WriteAllText(IO.Path.Combine(Site, "version.txt"), "1.0.0.0")
@@ -76,10 +87,7 @@ Public Class UpdateTests
 
     <Fact>
     Public Sub PatchReplacesEveryListedFileAndRestartsTheEditor()
-        IO.File.WriteAllText(IO.Path.Combine(Temp, "old-version.txt"), "1.0.0.0")
-        IO.File.WriteAllText(IO.Path.Combine(Site, "version.txt"), "1.0.0.1")
         Dim outside As String = IO.Path.GetFileName(TempFolder())
-        IO.File.WriteAllText(IO.Path.Combine(Site, "files.txt"), "readme.txt" & vbCrLf & "../" & outside & vbCrLf & "HTML Easy Edit.exe" & vbCrLf & "updater.exe" & vbCrLf)
         IO.File.WriteAllText(IO.Path.Combine(Install, "readme.txt"), "old")
         IO.File.WriteAllText(IO.Path.Combine(Install, "updater.exe.new"), "left by an update that failed")
         IO.File.WriteAllText(IO.Path.Combine(Site, "readme.txt"), "new")
@@ -87,10 +95,7 @@ Public Class UpdateTests
         For Each exe In {"HTML Easy Edit.exe", "updater.exe"}
             IO.File.WriteAllBytes(IO.Path.Combine(Site, exe), IO.File.ReadAllBytes(IO.Path.Combine(Install, exe)).Concat({0, 1, 2}).ToArray())
         Next
-        Dim updater As Process = Start("updater.exe")
-        Press("Return")
-        Press("Return")
-        Assert.True(updater.WaitForExit(30000))
+        Patch("readme.txt" & vbCrLf & "../" & outside & vbCrLf & "HTML Easy Edit.exe" & vbCrLf & "updater.exe" & vbCrLf)
         For Each exe In {"HTML Easy Edit.exe", "updater.exe"}
             Assert.Equal(New IO.FileInfo(IO.Path.Combine(Site, exe)).Length, New IO.FileInfo(IO.Path.Combine(Install, exe)).Length)
             Assert.Equal(New IO.FileInfo(IO.Path.Combine(Site, exe)).Length - 3, New IO.FileInfo(IO.Path.Combine(Install, exe & ".old")).Length)
@@ -103,14 +108,8 @@ Public Class UpdateTests
 
     <Fact>
     Public Sub PatchOfOtherFilesKeepsBothPrograms()
-        IO.File.WriteAllText(IO.Path.Combine(Temp, "old-version.txt"), "1.0.0.0")
-        IO.File.WriteAllText(IO.Path.Combine(Site, "version.txt"), "1.0.0.1")
-        IO.File.WriteAllText(IO.Path.Combine(Site, "files.txt"), "readme.txt")
         IO.File.WriteAllText(IO.Path.Combine(Site, "readme.txt"), "new")
-        Dim updater As Process = Start("updater.exe")
-        Press("Return")
-        Press("Return")
-        Assert.True(updater.WaitForExit(30000))
+        Patch("readme.txt")
         Assert.Equal("new", IO.File.ReadAllText(IO.Path.Combine(Install, "readme.txt")))
         Assert.Empty(IO.Directory.GetFiles(Install, "*.old"))
         Assert.True(WindowAppears("Untitled - HTML Easy Edit v1.0"))
