@@ -12,7 +12,7 @@ Public Class EditorTests
         Assert.Equal(Template, f.txtEdit.Text)
         Assert.Equal(58, f.txtEdit.SelectionStart)
         Assert.True(f.txtEdit.WordWrap And f.smiWordWrap.Checked)
-        Assert.False(f.SS1.Visible Or f.smiStatusStrip.Checked Or f.ToolStrip1.Visible Or f.MenuItem1.Checked)
+        Assert.False(f.SS1.Visible Or f.smiStatusStrip.Checked Or f.ToolStrip1.Visible Or f.smiEasyToolbar.Checked)
         Assert.Equal(New Size(500, 300), f.Size)
         Assert.True(Settings.SaveSTS)
     End Sub
@@ -134,13 +134,13 @@ Public Class EditorTests
     Public Sub TagsWrapTheSelectionAndPlaceTheCaret()
         Dim f = Editor()
         Dim cases = {(f.ssmiBold, "<b>x</b>", 4), (f.ssmiFont, "<font>x</font>", 7), (f.ssmiAnchor, "<a>x</a>", 4),
-                     (f.ssmi1, "<h1>x</h1>", 5), (f.ssmi2, "<h2>x</h2>", 5), (f.ssmi3, "<h3>x</h3>", 5),
-                     (f.ssmi4, "<h4>x</h4>", 5), (f.ssmi5, "<h5>x</h5>", 5), (f.ssmi6, "<h6>x</h6>", 5),
-                     (f.ssmiTitle, "<title>x</title>", 8), (f.MenuItem9, "<!--x-->", 8),
+                     (f.ssmiH1, "<h1>x</h1>", 5), (f.ssmiH2, "<h2>x</h2>", 5), (f.ssmiH3, "<h3>x</h3>", 5),
+                     (f.ssmiH4, "<h4>x</h4>", 5), (f.ssmiH5, "<h5>x</h5>", 5), (f.ssmiH6, "<h6>x</h6>", 5),
+                     (f.ssmiTitle, "<title>x</title>", 8), (f.ssmiComment, "<!--x-->", 8),
                      (f.ssmiPara, "<p>" & vbNewLine & "x" & vbNewLine & "</p>", 5), (f.ssmiBQ, "<blockquote>" & vbNewLine & "x" & vbNewLine & "</blockquote>", 14),
                      (f.ssmiHead, "<head>" & vbNewLine & "x" & vbNewLine & "</head>", 8), (f.ssmiHTML, "<html>" & vbNewLine & "x" & vbNewLine & "</html>", 8),
                      (f.ssmiBody, "<body>" & vbNewLine & "x" & vbNewLine & "</body>", 8),
-                     (f.MenuItem8, "<img  />", 5), (f.MenuItem13, "<br />", 6)}
+                     (f.ssmiImage, "<img  />", 5), (f.ssmiLineBreak, "<br />", 6)}
         For Each c In cases
             f.txtEdit.Text = "x"
             f.txtEdit.SelectAll()
@@ -155,7 +155,7 @@ Public Class EditorTests
         Dim f = Editor()
         f.txtEdit.Text = "ab p"
         f.txtEdit.Select(3, 1)
-        f.smiCustomTag.PerformClick()
+        f.ssmiTagSelectedText.PerformClick()
         Assert.Equal("ab <p></p>", f.txtEdit.Text)
         Assert.Equal(6, f.txtEdit.SelectionStart)
         f.txtEdit.Text = "i"
@@ -163,10 +163,10 @@ Public Class EditorTests
         f.TagToolStripMenuItem.PerformClick()
         Assert.Equal("<i></i>", f.txtEdit.Text)
         f.txtEdit.Select(0, 0)
-        Answer(AddressOf f.ssmiTST.PerformClick, "=div", "OK")
+        Answer(AddressOf f.ssmiCustomTag.PerformClick, "=div", "OK")
         Assert.Equal("<div></div><i></i>", f.txtEdit.Text)
         Assert.Equal(5, f.txtEdit.SelectionStart)
-        Answer(AddressOf f.smiCustomTag.PerformClick, "Cancel")
+        Answer(AddressOf f.ssmiTagSelectedText.PerformClick, "Cancel")
         Assert.Equal("<div></div><i></i>", f.txtEdit.Text)
     End Sub
 
@@ -174,11 +174,11 @@ Public Class EditorTests
     Public Sub ColorsInsertTheirHexCode()
         Dim f = Editor()
         f.txtEdit.Text = ""
-        For Each item In {f.MenuItem14, f.MenuItem15, f.MenuItem17, f.MenuItem18, f.MenuItem19}
+        For Each item In {f.ssmiRed, f.ssmiGreen, f.ssmiBlue, f.ssmiBlack, f.ssmiWhite}
             item.PerformClick()
         Next
         f.cdAddColor.Color = Color.FromArgb(10, 200, 5)
-        Answer(AddressOf f.MenuItem20.PerformClick, "OK")
+        Answer(AddressOf f.ssmiCustomColor.PerformClick, "OK")
         Assert.Equal("#FF0000#00FF00#0000FF#000000#FFFFFF#0AC805", f.txtEdit.Text)
     End Sub
 
@@ -209,10 +209,10 @@ Public Class EditorTests
     <Fact>
     Public Sub ViewTogglesAreKept()
         Dim f = Editor()
-        f.MenuItem1.PerformClick()
+        f.smiEasyToolbar.PerformClick()
         f.smiStatusStrip.PerformClick()
         Assert.False(f.ToolStrip1.Visible Or f.SS1.Visible Or Settings.ETBOn Or Settings.SSOn)
-        f.MenuItem1.PerformClick()
+        f.smiEasyToolbar.PerformClick()
         f.smiStatusStrip.PerformClick()
         Assert.True(f.ToolStrip1.Visible And f.SS1.Visible And Settings.ETBOn And Settings.SSOn)
     End Sub

@@ -43,7 +43,7 @@ Partial Class frmMain
     Friend WithEvents MenuItem37 As System.Windows.Forms.MenuItem
     Friend WithEvents smiColorSelectedText As System.Windows.Forms.MenuItem
     Friend WithEvents tmrLC As System.Windows.Forms.Timer
-    Friend WithEvents smiCustomTag As System.Windows.Forms.MenuItem
+    Friend WithEvents ssmiTagSelectedText As System.Windows.Forms.MenuItem
     Friend WithEvents MenuItem3 As System.Windows.Forms.MenuItem
     Friend WithEvents smiColor As System.Windows.Forms.MenuItem
     Friend WithEvents smiHighlightSelectedText As System.Windows.Forms.MenuItem

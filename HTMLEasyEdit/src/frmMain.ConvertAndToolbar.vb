@@ -140,7 +140,7 @@ Partial Public Class frmMain
         End Try
     End Sub
 
-    Private Sub ssmiTST_Click(sender As System.Object, e As System.EventArgs) Handles ssmiTST.Click
+    Private Sub ssmiCustomTag_Click(sender As System.Object, e As System.EventArgs) Handles ssmiCustomTag.Click
         Try
             Dim message As String = "Enter string you wish to tag."
             Dim tagName As String = txtEdit.SelectedText.ToString
@@ -277,7 +277,7 @@ Partial Public Class frmMain
 
 #End Region
 
-    Private Sub ToolStripStatusLabel2_Click(sender As Object, e As EventArgs) Handles ToolStripStatusLabel2.Click
+    Private Sub lblCheckForUpdates1_Click(sender As Object, e As EventArgs) Handles lblCheckForUpdates1.Click
         CheckForUpdate()
     End Sub
 

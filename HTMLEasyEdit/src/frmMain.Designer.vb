@@ -12,12 +12,12 @@ Partial Class frmMain
         Me.lblFileName1 = New System.Windows.Forms.ToolStripStatusLabel()
         Me.lblTime1 = New System.Windows.Forms.ToolStripStatusLabel()
         Me.lblLC1 = New System.Windows.Forms.ToolStripStatusLabel()
-        Me.ToolStripStatusLabel2 = New System.Windows.Forms.ToolStripStatusLabel()
+        Me.lblCheckForUpdates1 = New System.Windows.Forms.ToolStripStatusLabel()
         Me.lblFileName = New System.Windows.Forms.ToolStripStatusLabel()
         Me.lblTime = New System.Windows.Forms.ToolStripStatusLabel()
         Me.lblLC = New System.Windows.Forms.ToolStripStatusLabel()
         Me.lblTag = New System.Windows.Forms.ToolStripStatusLabel()
-        Me.ToolStripStatusLabel1 = New System.Windows.Forms.ToolStripStatusLabel()
+        Me.lblCheckForUpdates = New System.Windows.Forms.ToolStripStatusLabel()
         Me.MM1 = New System.Windows.Forms.MainMenu(Me.components)
         Me.miFile = New System.Windows.Forms.MenuItem()
         Me.smiNew = New System.Windows.Forms.MenuItem()
@@ -54,33 +54,33 @@ Partial Class frmMain
         Me.smiTag = New System.Windows.Forms.MenuItem()
         Me.ssmiBold = New System.Windows.Forms.MenuItem()
         Me.ssmiFont = New System.Windows.Forms.MenuItem()
-        Me.MenuItem8 = New System.Windows.Forms.MenuItem()
+        Me.ssmiImage = New System.Windows.Forms.MenuItem()
         Me.ssmiAnchor = New System.Windows.Forms.MenuItem()
-        Me.MenuItem13 = New System.Windows.Forms.MenuItem()
+        Me.ssmiLineBreak = New System.Windows.Forms.MenuItem()
         Me.ssmiPara = New System.Windows.Forms.MenuItem()
-        Me.MenuItem9 = New System.Windows.Forms.MenuItem()
+        Me.ssmiComment = New System.Windows.Forms.MenuItem()
         Me.ssmiBQ = New System.Windows.Forms.MenuItem()
-        Me.ssmi1 = New System.Windows.Forms.MenuItem()
-        Me.ssmi2 = New System.Windows.Forms.MenuItem()
-        Me.ssmi3 = New System.Windows.Forms.MenuItem()
-        Me.ssmi4 = New System.Windows.Forms.MenuItem()
-        Me.ssmi5 = New System.Windows.Forms.MenuItem()
-        Me.ssmi6 = New System.Windows.Forms.MenuItem()
+        Me.ssmiH1 = New System.Windows.Forms.MenuItem()
+        Me.ssmiH2 = New System.Windows.Forms.MenuItem()
+        Me.ssmiH3 = New System.Windows.Forms.MenuItem()
+        Me.ssmiH4 = New System.Windows.Forms.MenuItem()
+        Me.ssmiH5 = New System.Windows.Forms.MenuItem()
+        Me.ssmiH6 = New System.Windows.Forms.MenuItem()
         Me.ssmiHead = New System.Windows.Forms.MenuItem()
         Me.ssmiHTML = New System.Windows.Forms.MenuItem()
         Me.ssmiTitle = New System.Windows.Forms.MenuItem()
         Me.ssmiBody = New System.Windows.Forms.MenuItem()
         Me.MenuItem2 = New System.Windows.Forms.MenuItem()
-        Me.smiCustomTag = New System.Windows.Forms.MenuItem()
-        Me.ssmiTST = New System.Windows.Forms.MenuItem()
+        Me.ssmiTagSelectedText = New System.Windows.Forms.MenuItem()
+        Me.ssmiCustomTag = New System.Windows.Forms.MenuItem()
         Me.MenuItem3 = New System.Windows.Forms.MenuItem()
         Me.smiColor = New System.Windows.Forms.MenuItem()
-        Me.MenuItem14 = New System.Windows.Forms.MenuItem()
-        Me.MenuItem15 = New System.Windows.Forms.MenuItem()
-        Me.MenuItem17 = New System.Windows.Forms.MenuItem()
-        Me.MenuItem18 = New System.Windows.Forms.MenuItem()
-        Me.MenuItem19 = New System.Windows.Forms.MenuItem()
-        Me.MenuItem20 = New System.Windows.Forms.MenuItem()
+        Me.ssmiRed = New System.Windows.Forms.MenuItem()
+        Me.ssmiGreen = New System.Windows.Forms.MenuItem()
+        Me.ssmiBlue = New System.Windows.Forms.MenuItem()
+        Me.ssmiBlack = New System.Windows.Forms.MenuItem()
+        Me.ssmiWhite = New System.Windows.Forms.MenuItem()
+        Me.ssmiCustomColor = New System.Windows.Forms.MenuItem()
         Me.smiTimeAndDate = New System.Windows.Forms.MenuItem()
         Me.miFormat = New System.Windows.Forms.MenuItem()
         Me.smiWordWrap = New System.Windows.Forms.MenuItem()
@@ -90,7 +90,7 @@ Partial Class frmMain
         Me.miView = New System.Windows.Forms.MenuItem()
         Me.smiViewWebsite = New System.Windows.Forms.MenuItem()
         Me.MenuItem28 = New System.Windows.Forms.MenuItem()
-        Me.MenuItem1 = New System.Windows.Forms.MenuItem()
+        Me.smiEasyToolbar = New System.Windows.Forms.MenuItem()
         Me.smiStatusStrip = New System.Windows.Forms.MenuItem()
         Me.miHelp = New System.Windows.Forms.MenuItem()
         Me.smiUpdate = New System.Windows.Forms.MenuItem()
@@ -145,7 +145,7 @@ Partial Class frmMain
         '
         'SS1
         '
-        Me.SS1.Items.AddRange(New System.Windows.Forms.ToolStripItem() {Me.lblFileName1, Me.lblTime1, Me.lblLC1, Me.ToolStripStatusLabel2})
+        Me.SS1.Items.AddRange(New System.Windows.Forms.ToolStripItem() {Me.lblFileName1, Me.lblTime1, Me.lblLC1, Me.lblCheckForUpdates1})
         Me.SS1.Location = New System.Drawing.Point(0, 194)
         Me.SS1.Name = "SS1"
         Me.SS1.Size = New System.Drawing.Size(692, 24)
@@ -173,13 +173,13 @@ Partial Class frmMain
         Me.lblLC1.Size = New System.Drawing.Size(21, 19)
         Me.lblLC1.Text = "LC"
         '
-        'ToolStripStatusLabel2
+        'lblCheckForUpdates1
         '
-        Me.ToolStripStatusLabel2.BorderSides = System.Windows.Forms.ToolStripStatusLabelBorderSides.Left
-        Me.ToolStripStatusLabel2.IsLink = True
-        Me.ToolStripStatusLabel2.Name = "ToolStripStatusLabel2"
-        Me.ToolStripStatusLabel2.Size = New System.Drawing.Size(119, 19)
-        Me.ToolStripStatusLabel2.Text = "Check For Updates..."
+        Me.lblCheckForUpdates1.BorderSides = System.Windows.Forms.ToolStripStatusLabelBorderSides.Left
+        Me.lblCheckForUpdates1.IsLink = True
+        Me.lblCheckForUpdates1.Name = "lblCheckForUpdates1"
+        Me.lblCheckForUpdates1.Size = New System.Drawing.Size(119, 19)
+        Me.lblCheckForUpdates1.Text = "Check For Updates..."
         '
         'lblFileName
         '
@@ -208,15 +208,15 @@ Partial Class frmMain
         Me.lblTag.Name = "lblTag"
         Me.lblTag.Size = New System.Drawing.Size(0, 19)
         '
-        'ToolStripStatusLabel1
+        'lblCheckForUpdates
         '
-        Me.ToolStripStatusLabel1.BorderSides = System.Windows.Forms.ToolStripStatusLabelBorderSides.Left
-        Me.ToolStripStatusLabel1.BorderStyle = System.Windows.Forms.Border3DStyle.Etched
-        Me.ToolStripStatusLabel1.IsLink = True
-        Me.ToolStripStatusLabel1.Name = "ToolStripStatusLabel1"
-        Me.ToolStripStatusLabel1.Size = New System.Drawing.Size(119, 19)
-        Me.ToolStripStatusLabel1.Text = "Check For Updates..."
-        Me.ToolStripStatusLabel1.TextAlign = System.Drawing.ContentAlignment.MiddleLeft
+        Me.lblCheckForUpdates.BorderSides = System.Windows.Forms.ToolStripStatusLabelBorderSides.Left
+        Me.lblCheckForUpdates.BorderStyle = System.Windows.Forms.Border3DStyle.Etched
+        Me.lblCheckForUpdates.IsLink = True
+        Me.lblCheckForUpdates.Name = "lblCheckForUpdates"
+        Me.lblCheckForUpdates.Size = New System.Drawing.Size(119, 19)
+        Me.lblCheckForUpdates.Text = "Check For Updates..."
+        Me.lblCheckForUpdates.TextAlign = System.Drawing.ContentAlignment.MiddleLeft
         '
         'MM1
         '
@@ -404,7 +404,7 @@ Partial Class frmMain
         'smiTag
         '
         Me.smiTag.Index = 2
-        Me.smiTag.MenuItems.AddRange(New System.Windows.Forms.MenuItem() {Me.ssmiBold, Me.ssmiFont, Me.MenuItem8, Me.ssmiAnchor, Me.MenuItem13, Me.ssmiPara, Me.MenuItem9, Me.ssmiBQ, Me.ssmi1, Me.ssmi2, Me.ssmi3, Me.ssmi4, Me.ssmi5, Me.ssmi6, Me.ssmiHead, Me.ssmiHTML, Me.ssmiTitle, Me.ssmiBody, Me.MenuItem2, Me.smiCustomTag, Me.ssmiTST})
+        Me.smiTag.MenuItems.AddRange(New System.Windows.Forms.MenuItem() {Me.ssmiBold, Me.ssmiFont, Me.ssmiImage, Me.ssmiAnchor, Me.ssmiLineBreak, Me.ssmiPara, Me.ssmiComment, Me.ssmiBQ, Me.ssmiH1, Me.ssmiH2, Me.ssmiH3, Me.ssmiH4, Me.ssmiH5, Me.ssmiH6, Me.ssmiHead, Me.ssmiHTML, Me.ssmiTitle, Me.ssmiBody, Me.MenuItem2, Me.ssmiTagSelectedText, Me.ssmiCustomTag})
         Me.smiTag.Text = "Tag"
         '
         'ssmiBold
@@ -419,11 +419,11 @@ Partial Class frmMain
         Me.ssmiFont.Shortcut = System.Windows.Forms.Shortcut.CtrlShiftF
         Me.ssmiFont.Text = "Font"
         '
-        'MenuItem8
+        'ssmiImage
         '
-        Me.MenuItem8.Index = 2
-        Me.MenuItem8.Shortcut = System.Windows.Forms.Shortcut.CtrlI
-        Me.MenuItem8.Text = "Image"
+        Me.ssmiImage.Index = 2
+        Me.ssmiImage.Shortcut = System.Windows.Forms.Shortcut.CtrlI
+        Me.ssmiImage.Text = "Image"
         '
         'ssmiAnchor
         '
@@ -431,11 +431,11 @@ Partial Class frmMain
         Me.ssmiAnchor.Shortcut = System.Windows.Forms.Shortcut.CtrlShiftA
         Me.ssmiAnchor.Text = "Anchor"
         '
-        'MenuItem13
+        'ssmiLineBreak
         '
-        Me.MenuItem13.Index = 4
-        Me.MenuItem13.Shortcut = System.Windows.Forms.Shortcut.CtrlK
-        Me.MenuItem13.Text = "Line Break"
+        Me.ssmiLineBreak.Index = 4
+        Me.ssmiLineBreak.Shortcut = System.Windows.Forms.Shortcut.CtrlK
+        Me.ssmiLineBreak.Text = "Line Break"
         '
         'ssmiPara
         '
@@ -443,11 +443,11 @@ Partial Class frmMain
         Me.ssmiPara.Shortcut = System.Windows.Forms.Shortcut.CtrlShiftP
         Me.ssmiPara.Text = "Paragraph"
         '
-        'MenuItem9
+        'ssmiComment
         '
-        Me.MenuItem9.Index = 6
-        Me.MenuItem9.Shortcut = System.Windows.Forms.Shortcut.CtrlShiftC
-        Me.MenuItem9.Text = "Comment"
+        Me.ssmiComment.Index = 6
+        Me.ssmiComment.Shortcut = System.Windows.Forms.Shortcut.CtrlShiftC
+        Me.ssmiComment.Text = "Comment"
         '
         'ssmiBQ
         '
@@ -455,41 +455,41 @@ Partial Class frmMain
         Me.ssmiBQ.Shortcut = System.Windows.Forms.Shortcut.CtrlShiftQ
         Me.ssmiBQ.Text = "Blockquote"
         '
-        'ssmi1
+        'ssmiH1
         '
-        Me.ssmi1.Index = 8
-        Me.ssmi1.Shortcut = System.Windows.Forms.Shortcut.Ctrl1
-        Me.ssmi1.Text = "Heading 1"
+        Me.ssmiH1.Index = 8
+        Me.ssmiH1.Shortcut = System.Windows.Forms.Shortcut.Ctrl1
+        Me.ssmiH1.Text = "Heading 1"
         '
-        'ssmi2
+        'ssmiH2
         '
-        Me.ssmi2.Index = 9
-        Me.ssmi2.Shortcut = System.Windows.Forms.Shortcut.Ctrl2
-        Me.ssmi2.Text = "Heading 2"
+        Me.ssmiH2.Index = 9
+        Me.ssmiH2.Shortcut = System.Windows.Forms.Shortcut.Ctrl2
+        Me.ssmiH2.Text = "Heading 2"
         '
-        'ssmi3
+        'ssmiH3
         '
-        Me.ssmi3.Index = 10
-        Me.ssmi3.Shortcut = System.Windows.Forms.Shortcut.Ctrl3
-        Me.ssmi3.Text = "Heading 3"
+        Me.ssmiH3.Index = 10
+        Me.ssmiH3.Shortcut = System.Windows.Forms.Shortcut.Ctrl3
+        Me.ssmiH3.Text = "Heading 3"
         '
-        'ssmi4
+        'ssmiH4
         '
-        Me.ssmi4.Index = 11
-        Me.ssmi4.Shortcut = System.Windows.Forms.Shortcut.Ctrl4
-        Me.ssmi4.Text = "Heading 4"
+        Me.ssmiH4.Index = 11
+        Me.ssmiH4.Shortcut = System.Windows.Forms.Shortcut.Ctrl4
+        Me.ssmiH4.Text = "Heading 4"
         '
-        'ssmi5
+        'ssmiH5
         '
-        Me.ssmi5.Index = 12
-        Me.ssmi5.Shortcut = System.Windows.Forms.Shortcut.Ctrl5
-        Me.ssmi5.Text = "Heading 5"
+        Me.ssmiH5.Index = 12
+        Me.ssmiH5.Shortcut = System.Windows.Forms.Shortcut.Ctrl5
+        Me.ssmiH5.Text = "Heading 5"
         '
-        'ssmi6
+        'ssmiH6
         '
-        Me.ssmi6.Index = 13
-        Me.ssmi6.Shortcut = System.Windows.Forms.Shortcut.Ctrl6
-        Me.ssmi6.Text = "Heading 6"
+        Me.ssmiH6.Index = 13
+        Me.ssmiH6.Shortcut = System.Windows.Forms.Shortcut.Ctrl6
+        Me.ssmiH6.Text = "Heading 6"
         '
         'ssmiHead
         '
@@ -520,17 +520,17 @@ Partial Class frmMain
         Me.MenuItem2.Index = 18
         Me.MenuItem2.Text = "-"
         '
-        'smiCustomTag
+        'ssmiTagSelectedText
         '
-        Me.smiCustomTag.Index = 19
-        Me.smiCustomTag.Shortcut = System.Windows.Forms.Shortcut.CtrlShiftT
-        Me.smiCustomTag.Text = "Tag Selected Text"
+        Me.ssmiTagSelectedText.Index = 19
+        Me.ssmiTagSelectedText.Shortcut = System.Windows.Forms.Shortcut.CtrlShiftT
+        Me.ssmiTagSelectedText.Text = "Tag Selected Text"
         '
-        'ssmiTST
+        'ssmiCustomTag
         '
-        Me.ssmiTST.Index = 20
-        Me.ssmiTST.Shortcut = System.Windows.Forms.Shortcut.CtrlT
-        Me.ssmiTST.Text = "Custom Tag"
+        Me.ssmiCustomTag.Index = 20
+        Me.ssmiCustomTag.Shortcut = System.Windows.Forms.Shortcut.CtrlT
+        Me.ssmiCustomTag.Text = "Custom Tag"
         '
         'MenuItem3
         '
@@ -540,44 +540,44 @@ Partial Class frmMain
         'smiColor
         '
         Me.smiColor.Index = 4
-        Me.smiColor.MenuItems.AddRange(New System.Windows.Forms.MenuItem() {Me.MenuItem14, Me.MenuItem15, Me.MenuItem17, Me.MenuItem18, Me.MenuItem19, Me.MenuItem20})
+        Me.smiColor.MenuItems.AddRange(New System.Windows.Forms.MenuItem() {Me.ssmiRed, Me.ssmiGreen, Me.ssmiBlue, Me.ssmiBlack, Me.ssmiWhite, Me.ssmiCustomColor})
         Me.smiColor.Text = "Color"
         '
-        'MenuItem14
+        'ssmiRed
         '
-        Me.MenuItem14.Index = 0
-        Me.MenuItem14.Shortcut = System.Windows.Forms.Shortcut.CtrlShiftR
-        Me.MenuItem14.Text = "Red"
+        Me.ssmiRed.Index = 0
+        Me.ssmiRed.Shortcut = System.Windows.Forms.Shortcut.CtrlShiftR
+        Me.ssmiRed.Text = "Red"
         '
-        'MenuItem15
+        'ssmiGreen
         '
-        Me.MenuItem15.Index = 1
-        Me.MenuItem15.Shortcut = System.Windows.Forms.Shortcut.CtrlShiftG
-        Me.MenuItem15.Text = "Green"
+        Me.ssmiGreen.Index = 1
+        Me.ssmiGreen.Shortcut = System.Windows.Forms.Shortcut.CtrlShiftG
+        Me.ssmiGreen.Text = "Green"
         '
-        'MenuItem17
+        'ssmiBlue
         '
-        Me.MenuItem17.Index = 2
-        Me.MenuItem17.Shortcut = System.Windows.Forms.Shortcut.CtrlShiftL
-        Me.MenuItem17.Text = "Blue"
+        Me.ssmiBlue.Index = 2
+        Me.ssmiBlue.Shortcut = System.Windows.Forms.Shortcut.CtrlShiftL
+        Me.ssmiBlue.Text = "Blue"
         '
-        'MenuItem18
+        'ssmiBlack
         '
-        Me.MenuItem18.Index = 3
-        Me.MenuItem18.Shortcut = System.Windows.Forms.Shortcut.CtrlShiftK
-        Me.MenuItem18.Text = "Black"
+        Me.ssmiBlack.Index = 3
+        Me.ssmiBlack.Shortcut = System.Windows.Forms.Shortcut.CtrlShiftK
+        Me.ssmiBlack.Text = "Black"
         '
-        'MenuItem19
+        'ssmiWhite
         '
-        Me.MenuItem19.Index = 4
-        Me.MenuItem19.Shortcut = System.Windows.Forms.Shortcut.CtrlShiftW
-        Me.MenuItem19.Text = "White"
+        Me.ssmiWhite.Index = 4
+        Me.ssmiWhite.Shortcut = System.Windows.Forms.Shortcut.CtrlShiftW
+        Me.ssmiWhite.Text = "White"
         '
-        'MenuItem20
+        'ssmiCustomColor
         '
-        Me.MenuItem20.Index = 5
-        Me.MenuItem20.Shortcut = System.Windows.Forms.Shortcut.CtrlShiftU
-        Me.MenuItem20.Text = "Custom"
+        Me.ssmiCustomColor.Index = 5
+        Me.ssmiCustomColor.Shortcut = System.Windows.Forms.Shortcut.CtrlShiftU
+        Me.ssmiCustomColor.Text = "Custom"
         '
         'smiTimeAndDate
         '
@@ -614,7 +614,7 @@ Partial Class frmMain
         'miView
         '
         Me.miView.Index = 4
-        Me.miView.MenuItems.AddRange(New System.Windows.Forms.MenuItem() {Me.smiViewWebsite, Me.MenuItem28, Me.MenuItem1, Me.smiStatusStrip})
+        Me.miView.MenuItems.AddRange(New System.Windows.Forms.MenuItem() {Me.smiViewWebsite, Me.MenuItem28, Me.smiEasyToolbar, Me.smiStatusStrip})
         Me.miView.Text = "View"
         '
         'smiViewWebsite
@@ -628,11 +628,11 @@ Partial Class frmMain
         Me.MenuItem28.Index = 1
         Me.MenuItem28.Text = "-"
         '
-        'MenuItem1
+        'smiEasyToolbar
         '
-        Me.MenuItem1.Checked = True
-        Me.MenuItem1.Index = 2
-        Me.MenuItem1.Text = "Easy Toolbar"
+        Me.smiEasyToolbar.Checked = True
+        Me.smiEasyToolbar.Index = 2
+        Me.smiEasyToolbar.Text = "Easy Toolbar"
         '
         'smiStatusStrip
         '

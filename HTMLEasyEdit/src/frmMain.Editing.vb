@@ -51,7 +51,7 @@ Partial Public Class frmMain
 #End Region
 
 #Region "LineColumnNumber() and Timer Tick()"
-    Private Sub Timer1_Tick(ByVal sender As System.Object, _
+    Private Sub tmrClock_Tick(ByVal sender As System.Object, _
     ByVal e As System.EventArgs) Handles tmrClock.Tick
 
         lblTime1.Text = My.Computer.Clock.LocalTime
@@ -460,7 +460,7 @@ Partial Public Class frmMain
 #End Region
 
 #Region "Custom Tag.."
-    Private Sub smiTag_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles smiCustomTag.Click
+    Private Sub ssmiTagSelectedText_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles ssmiTagSelectedText.Click
 
         'Tag tool
 

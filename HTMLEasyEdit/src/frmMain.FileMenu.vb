@@ -129,10 +129,10 @@ Partial Public Class frmMain
 
             If My.Settings.ETBOn = True Then
                 ToolStrip1.Visible = True
-                MenuItem1.Checked = True
+                smiEasyToolbar.Checked = True
             Else
                 ToolStrip1.Visible = False
-                MenuItem1.Checked = False
+                smiEasyToolbar.Checked = False
             End If
 
             If My.Settings.FirstRun = True Then
@@ -345,7 +345,7 @@ Partial Public Class frmMain
         End Try
     End Sub
 
-    Private Sub PrintDocument1_PrintPage(ByVal sender As System.Object, ByVal e As System.Drawing.Printing.PrintPageEventArgs) Handles pdocHTML.PrintPage
+    Private Sub pdocHTML_PrintPage(ByVal sender As System.Object, ByVal e As System.Drawing.Printing.PrintPageEventArgs) Handles pdocHTML.PrintPage
         Dim Chars As Integer
         Dim Lines As Integer
         Dim SF As New StringFormat
@@ -416,7 +416,7 @@ Partial Public Class frmMain
     End Sub
 
     Private Sub TagToolStripMenuItem_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles TagToolStripMenuItem.Click
-        smiTag_Click(Nothing, Nothing)
+        ssmiTagSelectedText_Click(Nothing, Nothing)
     End Sub
 
     ''' <summary>
@@ -457,15 +457,15 @@ Partial Public Class frmMain
     ''' <summary>
     ''' The toolbar state is saved at once so the next load restores it through ETBOn.
     ''' </summary>
-    Private Sub MenuItem1_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MenuItem1.Click
-        If MenuItem1.Checked = True Then
-            MenuItem1.Checked = False
+    Private Sub smiEasyToolbar_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles smiEasyToolbar.Click
+        If smiEasyToolbar.Checked = True Then
+            smiEasyToolbar.Checked = False
             ToolStrip1.Visible = False
             My.Settings.ETBOn = False
             My.Settings.Save()
             My.Settings.Reload()
         Else
-            MenuItem1.Checked = True
+            smiEasyToolbar.Checked = True
             ToolStrip1.Visible = True
             My.Settings.ETBOn = True
             My.Settings.Save()
@@ -476,7 +476,7 @@ Partial Public Class frmMain
     ''' <summary>
     ''' Clicking this status label runs the same update check as the automatic one on load.
     ''' </summary>
-    Private Sub ToolStripStatusLabel1_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles ToolStripStatusLabel1.Click
+    Private Sub lblCheckForUpdates_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles lblCheckForUpdates.Click
         CheckForUpdate()
     End Sub
 

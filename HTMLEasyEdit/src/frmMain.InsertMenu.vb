@@ -109,7 +109,7 @@ Partial Public Class frmMain
         End Try
     End Sub
 
-    Private Sub ssmi1_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles ssmi1.Click
+    Private Sub ssmiH1_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles ssmiH1.Click
         Try
             Dim selection As String
             selection = txtEdit.SelectedText
@@ -132,7 +132,7 @@ Partial Public Class frmMain
         End Try
     End Sub
 
-    Private Sub ssmi2_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles ssmi2.Click
+    Private Sub ssmiH2_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles ssmiH2.Click
         Try
             Dim selection As String
             selection = txtEdit.SelectedText
@@ -153,7 +153,7 @@ Partial Public Class frmMain
         End Try
     End Sub
 
-    Private Sub ssmi3_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles ssmi3.Click
+    Private Sub ssmiH3_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles ssmiH3.Click
         Try
             Dim selection As String
             selection = txtEdit.SelectedText
@@ -174,7 +174,7 @@ Partial Public Class frmMain
         End Try
     End Sub
 
-    Private Sub ssmi4_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles ssmi4.Click
+    Private Sub ssmiH4_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles ssmiH4.Click
         Try
             Dim selection As String
             selection = txtEdit.SelectedText
@@ -195,7 +195,7 @@ Partial Public Class frmMain
         End Try
     End Sub
 
-    Private Sub ssmi5_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles ssmi5.Click
+    Private Sub ssmiH5_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles ssmiH5.Click
         Try
             Dim selection As String
             selection = txtEdit.SelectedText
@@ -216,7 +216,7 @@ Partial Public Class frmMain
         End Try
     End Sub
 
-    Private Sub ssmi6_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles ssmi6.Click
+    Private Sub ssmiH6_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles ssmiH6.Click
         Try
             Dim selection As String
             selection = txtEdit.SelectedText
@@ -377,7 +377,7 @@ Partial Public Class frmMain
     ''' Inserts an empty image tag in place of any selection. The selected text is overwritten, not
     ''' wrapped.
     ''' </summary>
-    Private Sub MenuItem8_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MenuItem8.Click
+    Private Sub ssmiImage_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles ssmiImage.Click
         Try
             Dim tagtext As String
             Dim tagstartindex As Integer
@@ -399,7 +399,7 @@ Partial Public Class frmMain
         End Try
     End Sub
 
-    Private Sub MenuItem9_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MenuItem9.Click
+    Private Sub ssmiComment_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles ssmiComment.Click
         Try
             Dim selection As String
             selection = txtEdit.SelectedText
@@ -423,7 +423,7 @@ Partial Public Class frmMain
         End Try
     End Sub
 
-    Private Sub MenuItem13_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MenuItem13.Click
+    Private Sub ssmiLineBreak_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles ssmiLineBreak.Click
         Try
             Dim tagtext As String
             Dim tagstartindex As Integer
@@ -445,7 +445,7 @@ Partial Public Class frmMain
     End Sub
 
 
-    Private Sub MenuItem20_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MenuItem20.Click
+    Private Sub ssmiCustomColor_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles ssmiCustomColor.Click
         Try
             ' Cancelling the dialog inserts nothing and leaves the selection as it was.
             If cdAddColor.ShowDialog = Windows.Forms.DialogResult.OK Then
@@ -482,7 +482,7 @@ Partial Public Class frmMain
     ''' The preset colour commands put a fixed code in place of the selection, with no tag around
     ''' it.
     ''' </summary>
-    Private Sub MenuItem19_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MenuItem19.Click
+    Private Sub ssmiWhite_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles ssmiWhite.Click
         Try
             txtEdit.SelectedText = "#FFFFFF"
         Catch ex As Exception
@@ -490,7 +490,7 @@ Partial Public Class frmMain
         End Try
     End Sub
 
-    Private Sub MenuItem18_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MenuItem18.Click
+    Private Sub ssmiBlack_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles ssmiBlack.Click
         Try
             txtEdit.SelectedText = "#000000"
         Catch ex As Exception
@@ -498,7 +498,7 @@ Partial Public Class frmMain
         End Try
     End Sub
 
-    Private Sub MenuItem17_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MenuItem17.Click
+    Private Sub ssmiBlue_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles ssmiBlue.Click
         Try
             txtEdit.SelectedText = "#0000FF"
         Catch ex As Exception
@@ -506,7 +506,7 @@ Partial Public Class frmMain
         End Try
     End Sub
 
-    Private Sub MenuItem15_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MenuItem15.Click
+    Private Sub ssmiGreen_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles ssmiGreen.Click
         Try
             txtEdit.SelectedText = "#00FF00"
         Catch ex As Exception
@@ -514,7 +514,7 @@ Partial Public Class frmMain
         End Try
     End Sub
 
-    Private Sub MenuItem14_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MenuItem14.Click
+    Private Sub ssmiRed_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles ssmiRed.Click
         Try
             txtEdit.SelectedText = "#FF0000"
         Catch ex As Exception

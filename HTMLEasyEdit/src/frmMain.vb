@@ -27,20 +27,20 @@ Partial Public Class frmMain
 	Friend WithEvents SelectAllToolStripMenuItem As System.Windows.Forms.ToolStripMenuItem
 	Friend WithEvents ToolStripSeparator3 As System.Windows.Forms.ToolStripSeparator
 	Friend WithEvents TagToolStripMenuItem As System.Windows.Forms.ToolStripMenuItem
-	Friend WithEvents MenuItem1 As System.Windows.Forms.MenuItem
+	Friend WithEvents smiEasyToolbar As System.Windows.Forms.MenuItem
 	Friend WithEvents toolStripSeparator As System.Windows.Forms.ToolStripSeparator
 	Friend WithEvents toolStripSeparator4 As System.Windows.Forms.ToolStripSeparator
-	Friend WithEvents ToolStripStatusLabel1 As System.Windows.Forms.ToolStripStatusLabel
+	Friend WithEvents lblCheckForUpdates As System.Windows.Forms.ToolStripStatusLabel
 	Friend WithEvents smiUpdate As System.Windows.Forms.MenuItem
 	Friend WithEvents ssmiBold As System.Windows.Forms.MenuItem
 	Friend WithEvents ssmiFont As System.Windows.Forms.MenuItem
 	Friend WithEvents ssmiAnchor As System.Windows.Forms.MenuItem
-	Friend WithEvents ssmi1 As System.Windows.Forms.MenuItem
-	Friend WithEvents ssmi2 As System.Windows.Forms.MenuItem
-	Friend WithEvents ssmi3 As System.Windows.Forms.MenuItem
-	Friend WithEvents ssmi4 As System.Windows.Forms.MenuItem
-	Friend WithEvents ssmi5 As System.Windows.Forms.MenuItem
-	Friend WithEvents ssmi6 As System.Windows.Forms.MenuItem
+	Friend WithEvents ssmiH1 As System.Windows.Forms.MenuItem
+	Friend WithEvents ssmiH2 As System.Windows.Forms.MenuItem
+	Friend WithEvents ssmiH3 As System.Windows.Forms.MenuItem
+	Friend WithEvents ssmiH4 As System.Windows.Forms.MenuItem
+	Friend WithEvents ssmiH5 As System.Windows.Forms.MenuItem
+	Friend WithEvents ssmiH6 As System.Windows.Forms.MenuItem
 	Friend WithEvents smiTag As System.Windows.Forms.MenuItem
 	Friend WithEvents ssmiPara As System.Windows.Forms.MenuItem
 	Friend WithEvents ssmiBQ As System.Windows.Forms.MenuItem
@@ -48,21 +48,21 @@ Partial Public Class frmMain
 	Friend WithEvents ssmiHTML As System.Windows.Forms.MenuItem
 	Friend WithEvents ssmiTitle As System.Windows.Forms.MenuItem
 	Friend WithEvents ssmiBody As System.Windows.Forms.MenuItem
-	Friend WithEvents MenuItem8 As System.Windows.Forms.MenuItem
-	Friend WithEvents MenuItem9 As System.Windows.Forms.MenuItem
-	Friend WithEvents MenuItem13 As System.Windows.Forms.MenuItem
-	Friend WithEvents MenuItem14 As System.Windows.Forms.MenuItem
-	Friend WithEvents MenuItem15 As System.Windows.Forms.MenuItem
-	Friend WithEvents MenuItem17 As System.Windows.Forms.MenuItem
-	Friend WithEvents MenuItem18 As System.Windows.Forms.MenuItem
-	Friend WithEvents MenuItem19 As System.Windows.Forms.MenuItem
-	Friend WithEvents MenuItem20 As System.Windows.Forms.MenuItem
+	Friend WithEvents ssmiImage As System.Windows.Forms.MenuItem
+	Friend WithEvents ssmiComment As System.Windows.Forms.MenuItem
+	Friend WithEvents ssmiLineBreak As System.Windows.Forms.MenuItem
+	Friend WithEvents ssmiRed As System.Windows.Forms.MenuItem
+	Friend WithEvents ssmiGreen As System.Windows.Forms.MenuItem
+	Friend WithEvents ssmiBlue As System.Windows.Forms.MenuItem
+	Friend WithEvents ssmiBlack As System.Windows.Forms.MenuItem
+	Friend WithEvents ssmiWhite As System.Windows.Forms.MenuItem
+	Friend WithEvents ssmiCustomColor As System.Windows.Forms.MenuItem
 	Friend WithEvents MenuItem5 As System.Windows.Forms.MenuItem
 	Friend WithEvents smiConvert As System.Windows.Forms.MenuItem
 	Friend WithEvents ofdRTF As System.Windows.Forms.OpenFileDialog
 	Friend WithEvents MenuItem2 As System.Windows.Forms.MenuItem
 	Friend WithEvents MenuItem11 As System.Windows.Forms.MenuItem
-	Friend WithEvents ssmiTST As System.Windows.Forms.MenuItem
+	Friend WithEvents ssmiCustomTag As System.Windows.Forms.MenuItem
 	Friend WithEvents toolStripSeparator5 As System.Windows.Forms.ToolStripSeparator
 	Friend WithEvents toolStripSeparator6 As System.Windows.Forms.ToolStripSeparator
 	Friend WithEvents ToolStrip1 As System.Windows.Forms.ToolStrip
@@ -81,7 +81,7 @@ Partial Public Class frmMain
 	Friend WithEvents lblFileName1 As System.Windows.Forms.ToolStripStatusLabel
 	Friend WithEvents lblTime1 As System.Windows.Forms.ToolStripStatusLabel
 	Friend WithEvents lblLC1 As System.Windows.Forms.ToolStripStatusLabel
-	Friend WithEvents ToolStripStatusLabel2 As System.Windows.Forms.ToolStripStatusLabel
+	Friend WithEvents lblCheckForUpdates1 As System.Windows.Forms.ToolStripStatusLabel
 
 	''' <summary>
 	''' Created once with the form, so page settings chosen at one point stay in effect for later
