@@ -143,12 +143,10 @@ Partial Public Class frmMain
     Private Sub ssmiCustomTag_Click(sender As System.Object, e As System.EventArgs) Handles ssmiCustomTag.Click
         Try
             Dim message As String = "Enter string you wish to tag."
-            Dim tagName As String = txtEdit.SelectedText.ToString
-            Dim str As String = txtEdit.SelectedText.ToString
+            Dim tagName As String
             ' Selection start is captured before Text is reassigned, because replacing Text resets
             ' the selection and caret.
             Dim sts As Integer = txtEdit.SelectionStart
-            Dim stl As Integer = txtEdit.SelectionLength
 
             ' InputBox returns "" both for empty input and for Cancel, and either one leaves the
             ' text unchanged.

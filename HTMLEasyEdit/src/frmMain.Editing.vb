@@ -8,8 +8,7 @@ Partial Public Class frmMain
     Public Function InString(ByRef sMas As String, ByRef sDum As String) As Integer
         ' Returns the 1-based position of the first exact-case match, or 0 when there is none or
         ' sMas is empty.
-        Const i1 As Integer = 1
-        For i As Integer = i1 To sMas.Length
+        For i As Integer = 1 To sMas.Length
             ' Near the end Mid returns a shorter piece, which cannot equal sDum, so no bounds
             ' check is needed.
             If Mid(sMas, i, sDum.Length) = sDum Then
@@ -192,7 +191,6 @@ Partial Public Class frmMain
 
             If dcACol = System.Windows.Forms.DialogResult.OK Then
 
-                Dim lngColor As Long = cdAddColor.Color.ToArgb
                 Dim ri As Integer = cdAddColor.Color.R
                 Dim gi As Integer = cdAddColor.Color.G
                 Dim bi As Integer = cdAddColor.Color.B
@@ -472,9 +470,8 @@ Partial Public Class frmMain
 
             Dim prompt As String = "Enter string you wish to tag."
             Dim input As String
-            input = txtEdit.SelectedText.ToString()
             Dim tagname As String
-            tagname = txtEdit.SelectedText.ToString()
+            tagname = txtEdit.SelectedText
 
             Dim tagger As String
             tagger = "<" & tagname & ">" & "</" & tagname & ">"
@@ -487,14 +484,6 @@ Partial Public Class frmMain
             'Main code
 
             If txtEdit.SelectedText <> "" Then
-                Dim iCursorPos As Int32
-        iCursorPos = txtEdit.SelectionStart
-
-                Dim iwatcp As Integer
-        iwatcp = iCursorPos.ToString()
-        Dim iwatcl As Integer
-                iwatcl = txtEdit.SelectedText.Length
-
                 ' The selected text becomes the tag name, not the tag content. Selecting "p" at
                 ' index 5 gives "<p></p>" and the caret at 5 + 2 + 1 = 8, between the tags.
                 txtEdit.SelectedText = tagger

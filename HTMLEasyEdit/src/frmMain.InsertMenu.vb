@@ -52,8 +52,6 @@ Partial Public Class frmMain
             tagselectionlength = txtEdit.SelectionLength
             tagtext = "<" + TAG + ">" + selection + "</" + TAG + ">"
             tagstartindex = txtEdit.SelectionStart
-            Dim selstart As Integer = txtEdit.SelectionStart.ToString
-            Dim selend As Integer = txtEdit.SelectedText.Length
             txtEdit.SelectedText = tagtext
             ' 3 is the length of "<b>". Selecting "hi" at index 10 gives "<b>hi</b>" and puts the
             ' caret at 10 + 3 + 2 = 15, right after "hi".
@@ -76,8 +74,6 @@ Partial Public Class frmMain
             ' The tag is written bare, with no attributes.
             tagtext = "<" + TAG + ">" + selection + "</" + TAG + ">"
             tagstartindex = txtEdit.SelectionStart
-            Dim selstart As Integer = txtEdit.SelectionStart.ToString
-            Dim selend As Integer = txtEdit.SelectedText.Length
             txtEdit.SelectedText = tagtext
             ' 6 is the length of "<font>".
             txtEdit.SelectionStart = tagstartindex + 6 + tagselectionlength
@@ -99,8 +95,6 @@ Partial Public Class frmMain
             ' No href is added; the anchor holds only the selected text.
             tagtext = "<" + TAG + ">" + selection + "</" + TAG + ">"
             tagstartindex = txtEdit.SelectionStart
-            Dim selstart As Integer = txtEdit.SelectionStart.ToString
-            Dim selend As Integer = txtEdit.SelectedText.Length
             txtEdit.SelectedText = tagtext
             ' 3 is the length of "<a>".
             txtEdit.SelectionStart = tagstartindex + 3 + tagselectionlength
@@ -121,8 +115,6 @@ Partial Public Class frmMain
             tagselectionlength = txtEdit.SelectionLength
             tagtext = "<" + TAG + ">" + selection + "</" + TAG + ">"
             tagstartindex = txtEdit.SelectionStart
-            Dim selstart As Integer = txtEdit.SelectionStart.ToString
-            Dim selend As Integer = txtEdit.SelectedText.Length
             txtEdit.SelectedText = tagtext
             ' 4 is the length of "<h1>". Every heading tag up to h6 has the same length, so the
             ' same offset is used for all of them.
@@ -144,8 +136,6 @@ Partial Public Class frmMain
             tagselectionlength = txtEdit.SelectionLength
             tagtext = "<" + TAG + ">" + selection + "</" + TAG + ">"
             tagstartindex = txtEdit.SelectionStart
-            Dim selstart As Integer = txtEdit.SelectionStart.ToString
-            Dim selend As Integer = txtEdit.SelectedText.Length
             txtEdit.SelectedText = tagtext
             txtEdit.SelectionStart = tagstartindex + 4 + tagselectionlength
         Catch ex As Exception
@@ -165,8 +155,6 @@ Partial Public Class frmMain
             tagselectionlength = txtEdit.SelectionLength
             tagtext = "<" + TAG + ">" + selection + "</" + TAG + ">"
             tagstartindex = txtEdit.SelectionStart
-            Dim selstart As Integer = txtEdit.SelectionStart.ToString
-            Dim selend As Integer = txtEdit.SelectedText.Length
             txtEdit.SelectedText = tagtext
             txtEdit.SelectionStart = tagstartindex + 4 + tagselectionlength
         Catch ex As Exception
@@ -186,8 +174,6 @@ Partial Public Class frmMain
             tagselectionlength = txtEdit.SelectionLength
             tagtext = "<" + TAG + ">" + selection + "</" + TAG + ">"
             tagstartindex = txtEdit.SelectionStart
-            Dim selstart As Integer = txtEdit.SelectionStart.ToString
-            Dim selend As Integer = txtEdit.SelectedText.Length
             txtEdit.SelectedText = tagtext
             txtEdit.SelectionStart = tagstartindex + 4 + tagselectionlength
         Catch ex As Exception
@@ -207,8 +193,6 @@ Partial Public Class frmMain
             tagselectionlength = txtEdit.SelectionLength
             tagtext = "<" + TAG + ">" + selection + "</" + TAG + ">"
             tagstartindex = txtEdit.SelectionStart
-            Dim selstart As Integer = txtEdit.SelectionStart.ToString
-            Dim selend As Integer = txtEdit.SelectedText.Length
             txtEdit.SelectedText = tagtext
             txtEdit.SelectionStart = tagstartindex + 4 + tagselectionlength
         Catch ex As Exception
@@ -228,8 +212,6 @@ Partial Public Class frmMain
             tagselectionlength = txtEdit.SelectionLength
             tagtext = "<" + TAG + ">" + selection + "</" + TAG + ">"
             tagstartindex = txtEdit.SelectionStart
-            Dim selstart As Integer = txtEdit.SelectionStart.ToString
-            Dim selend As Integer = txtEdit.SelectedText.Length
             txtEdit.SelectedText = tagtext
             txtEdit.SelectionStart = tagstartindex + 4 + tagselectionlength
         Catch ex As Exception
@@ -250,8 +232,6 @@ Partial Public Class frmMain
             ' Both tags go on their own lines, with the selection between them.
             tagtext = "<" + TAG + ">" & vbNewLine & selection & vbNewLine + "</" + TAG + ">"
             tagstartindex = txtEdit.SelectionStart
-            Dim selstart As Integer = txtEdit.SelectionStart.ToString
-            Dim selend As Integer = txtEdit.SelectedText.Length
             txtEdit.SelectedText = tagtext
             ' 3 is the length of "<p>" and the 1 is the line break after it, which the RichTextBox
             ' keeps as one character. Selecting "ab" at 0 leaves the caret at 0 + 3 + 2 + 1 = 6,
@@ -275,8 +255,6 @@ Partial Public Class frmMain
             ' Laid out on separate lines, the same way as the paragraph command.
             tagtext = "<" + TAG + ">" & vbNewLine & selection & vbNewLine + "</" + TAG + ">"
             tagstartindex = txtEdit.SelectionStart
-            Dim selstart As Integer = txtEdit.SelectionStart.ToString
-            Dim selend As Integer = txtEdit.SelectedText.Length
             txtEdit.SelectedText = tagtext
             ' 12 is the length of "<blockquote>", and the 1 is the line break that follows it.
             txtEdit.SelectionStart = tagstartindex + 12 + tagselectionlength + 1
@@ -297,8 +275,6 @@ Partial Public Class frmMain
             tagselectionlength = txtEdit.SelectionLength
             tagtext = "<" + TAG + ">" & vbNewLine & selection & vbNewLine + "</" + TAG + ">"
             tagstartindex = txtEdit.SelectionStart
-            Dim selstart As Integer = txtEdit.SelectionStart.ToString
-            Dim selend As Integer = txtEdit.SelectedText.Length
             txtEdit.SelectedText = tagtext
             ' 6 is the length of "<head>", plus 1 for the line break.
             txtEdit.SelectionStart = tagstartindex + 6 + tagselectionlength + 1
@@ -319,8 +295,6 @@ Partial Public Class frmMain
             tagselectionlength = txtEdit.SelectionLength
             tagtext = "<" + TAG + ">" & vbNewLine & selection & vbNewLine + "</" + TAG + ">"
             tagstartindex = txtEdit.SelectionStart
-            Dim selstart As Integer = txtEdit.SelectionStart.ToString
-            Dim selend As Integer = txtEdit.SelectedText.Length
             txtEdit.SelectedText = tagtext
             ' 6 is the length of "<html>", plus 1 for the line break.
             txtEdit.SelectionStart = tagstartindex + 6 + tagselectionlength + 1
@@ -342,8 +316,6 @@ Partial Public Class frmMain
             ' The title stays on one line, so no line break is counted in the offset.
             tagtext = "<" + TAG + ">" + selection + "</" + TAG + ">"
             tagstartindex = txtEdit.SelectionStart
-            Dim selstart As Integer = txtEdit.SelectionStart.ToString
-            Dim selend As Integer = txtEdit.SelectedText.Length
             txtEdit.SelectedText = tagtext
             ' 7 is the length of "<title>".
             txtEdit.SelectionStart = tagstartindex + 7 + tagselectionlength
@@ -364,8 +336,6 @@ Partial Public Class frmMain
             tagselectionlength = txtEdit.SelectionLength
             tagtext = "<" + TAG + ">" & vbNewLine & selection & vbNewLine + "</" + TAG + ">"
             tagstartindex = txtEdit.SelectionStart
-            Dim selstart As Integer = txtEdit.SelectionStart.ToString
-            Dim selend As Integer = txtEdit.SelectedText.Length
             txtEdit.SelectedText = tagtext
             txtEdit.SelectionStart = tagstartindex + 6 + tagselectionlength + 1
         Catch ex As Exception
@@ -388,8 +358,6 @@ Partial Public Class frmMain
             ' The tag has two spaces so that the caret can sit between them.
             tagtext = "<" + TAG + "  />"
             tagstartindex = txtEdit.SelectionStart
-            Dim selstart As Integer = txtEdit.SelectionStart.ToString
-            Dim selend As Integer = txtEdit.SelectedText.Length
             txtEdit.SelectedText = tagtext
             ' "<img " is 5 characters, so the caret lands between the two spaces, and attributes
             ' typed there stay separated from "/>".
@@ -412,8 +380,6 @@ Partial Public Class frmMain
             ' Builds "<!--" + selection + "-->" with no spaces inside the markers.
             tagtext = "<!" + TAG + selection + TAG + ">"
             tagstartindex = txtEdit.SelectionStart
-            Dim selstart As Integer = txtEdit.SelectionStart.ToString
-            Dim selend As Integer = txtEdit.SelectedText.Length
             txtEdit.SelectedText = tagtext
             ' 7 is the length of "<!--" plus "-->", so the caret ends after the whole comment. For
             ' example, "x" selected at 0 gives "<!--x-->" and a caret at 0 + 1 + 7 = 8.
@@ -434,8 +400,6 @@ Partial Public Class frmMain
             ' Like the image command, this replaces any selection instead of wrapping it.
             tagtext = "<" + TAG + " />"
             tagstartindex = txtEdit.SelectionStart
-            Dim selstart As Integer = txtEdit.SelectionStart.ToString
-            Dim selend As Integer = txtEdit.SelectedText.Length
             txtEdit.SelectedText = tagtext
             ' 6 is the whole of "<br />", so the caret lands right after the inserted tag.
             txtEdit.SelectionStart = tagstartindex + 6
@@ -449,7 +413,6 @@ Partial Public Class frmMain
         Try
             ' Cancelling the dialog inserts nothing and leaves the selection as it was.
             If cdAddColor.ShowDialog = Windows.Forms.DialogResult.OK Then
-                Dim AddColorValue As Long = cdAddColor.Color.ToArgb
 
                 Dim TestColorRed As Int32 = cdAddColor.Color.R
                 Dim TestColorGreen As Int32 = cdAddColor.Color.G
