@@ -17,7 +17,7 @@ Namespace My
 
         <Global.System.Diagnostics.DebuggerStepThroughAttribute()> _
         Protected Overrides Sub OnCreateMainForm()
-            Me.MainForm = Global.updater.Form1
+            Me.MainForm = Global.updater.frmUpdater
         End Sub
     End Class
 End Namespace
